@@ -87,7 +87,7 @@ Partial Public Class Form1
         If CompactGtype < 2 Then
             MyCName(0) = "IndividualID"
             If PopDataExist > 0 Then MyCName(1) = "PopData"
-            If PopFlagExist > 0 Then MyCName(2) = "PopFlag"
+            If PopFlagExist > 0 Then MyCName(PopDataExist + 1) = "PopFlag"
             If IndivLoc = True Then
                 MyCName(PopDataExist + PopFlagExist + 1) = "IndivLoc(X)"
                 MyCName(PopDataExist + PopFlagExist + 2) = "IndivLoc(Y)"
@@ -556,6 +556,7 @@ Partial Public Class Form1
                     Exit While
                 End If '//if it has a structure table;
             End While
+            If NumPops < 1 Then Throw New InvalidDataException("No Index table of assignments in file " & MyFileName)
             '--- adding new rows
             Form3.workTable.EndLoadData()
             strmReader.Close() : Cursor.Current = Cursors.Default

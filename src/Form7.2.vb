@@ -317,14 +317,14 @@ Partial Public Class Form7
                         ' In VB, True converts to -1, so Abs turns a checked box into 1 and an
                         ' unchecked one into 0. The other Abs(...Checked) lines in the file rely
                         ' on the same rule.
-                        strData = Abs(PopDataYes.Checked)
+                        strData = Abs(+PopDataYes.Checked)
                     Else
                         strData = ""
                         For ii As Integer = 0 To 6
                             strData += ClassFrq(ii).ToString & " "
                         Next
                         GenNewLine(Alpha, strData, "!REAL, Paaaa, Paabb, Pabab, Paaab, Paabc, Pabac, Pabcd")
-                        strData = Abs(HybridPopDataYes.Checked)
+                        strData = Abs(+HybridPopDataYes.Checked)
                     End If
                     ' The hierarchy field is 2 for two levels, 1 for a single level and 0 for the
                     ' spatial model, as set near the top of this sub.
@@ -361,7 +361,7 @@ Partial Public Class Form7
                             GenNewLine(Alpha, strData, "!REAL, Immigration rate into pop " & ii.ToString)
                         Next
                     End With
-                    GenNewLine(Alpha, Abs(RadioButton2.Checked).ToString, "!Boolean, 0/1=Sampling before migration = No/Yes")
+                    GenNewLine(Alpha, Abs(+RadioButton2.Checked).ToString, "!Boolean, 0/1=Sampling before migration = No/Yes")
                     GenNewLine(Alpha, NPop.ToString, "!Integer, Number of sampled populations")
                     GenNewLine(Alpha, MigPopFlag.Text, "!REAL, PopFlag=1 probability")
                     GenNewLine(Alpha, NLoci.ToString, "!Integer, Number of loci")
@@ -377,7 +377,7 @@ Partial Public Class Form7
                 GenNewLine(Alpha, FSLamda.ToString, "!REAL, FSLamda, mean Full sibship size for Poisson distribution")
                 GenNewLine(Alpha, HSLamda.ToString, "!REAL, HSLamda, mean Full sibship size for Poisson distribution")
                 GenNewLine(Alpha, SelfRate.ToString, "!REAL, selfing rate")
-                GenNewLine(Alpha, Abs(RecessiveYes.Checked).ToString, "!Boolean, 1/0=Recessive marker model = YES/NO")
+                GenNewLine(Alpha, Abs(+RecessiveYes.Checked).ToString, "!Boolean, 1/0=Recessive marker model = YES/NO")
                 GenNewLine(Alpha, Null.ToString, "!REAL, Null allele frequency")
                 GenNewLine(Alpha, DropRate.ToString, "!REAL, Allelic dropout rate")
                 GenNewLine(Alpha, Seed.ToString, "!INTEGER, Random number seed")
@@ -388,12 +388,12 @@ Partial Public Class Form7
                 GenNewLine(Alpha, Kmax.ToString, "!Integer, Maximum K value")
                 GenNewLine(Alpha, Scaler.ToString, "!Integer, 0/1/2/3 for no/weak/medium/strong scaling")
                 GenNewLine(Alpha$, SearchMethodListBox.SelectedIndex.ToString, "!Integer, clustering search method: assign prob/relatedness")
-                GenNewLine(Alpha, Abs(ComputeFreqYes.Checked).ToString, "!Boolean, 0/1 output allele frequency estimates = No/Yes")
-                GenNewLine(Alpha, Abs(LocusFstYes.Checked).ToString, "!Boolean, 0/1 output locus-Fst estimates = No/Yes")
-                GenNewLine(Alpha, Abs(KMeansYes.Checked).ToString, "!Boolean, 0/1 use K-Means method = No/Yes")
-                GenNewLine(Alpha, Abs(YesLocusAdmix.Checked).ToString, "!Boolean, 0/1 compute locus admixture = No/Yes")
+                GenNewLine(Alpha, Abs(+ComputeFreqYes.Checked).ToString, "!Boolean, 0/1 output allele frequency estimates = No/Yes")
+                GenNewLine(Alpha, Abs(+LocusFstYes.Checked).ToString, "!Boolean, 0/1 output locus-Fst estimates = No/Yes")
+                GenNewLine(Alpha, Abs(+KMeansYes.Checked).ToString, "!Boolean, 0/1 use K-Means method = No/Yes")
+                GenNewLine(Alpha, Abs(+YesLocusAdmix.Checked).ToString, "!Boolean, 0/1 compute locus admixture = No/Yes")
                 GenNewLine(Alpha, RelatednessListBox.SelectedIndex.ToString, "!Integer, 0/1/2: Compute relatedness = No/Wang/LynchRitland")
-                GenNewLine(Alpha, Abs(KinshipRadioButtonYes.Checked).ToString, "!Boolean, 0/1 infer kinship = No/Yes")
+                GenNewLine(Alpha, Abs(+KinshipRadioButtonYes.Checked).ToString, "!Boolean, 0/1 infer kinship = No/Yes")
                 GenNewLine(Alpha, FrePriorListBox.SelectedIndex.ToString, "!Integer, 0/1/2=Undefined/equal/unequal prior allele freq")
                 'The model output data into a file
                 OutPutHandle = New StreamWriter(ProjectParFile)

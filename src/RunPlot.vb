@@ -1,0 +1,61 @@
+Imports System.IO
+Imports System.Drawing.Drawing2D
+
+'XY charts: LogL against K, and run-time values against the iteration
+Public Class RunPlot
+    Inherits System.Windows.Forms.Form
+
+    Public title As String = ""
+    Friend PictureBox1 As New PictureBox With {.Dock = DockStyle.Fill}
+
+    Public Sub New()
+        ClientSize = New Size(820, 620)
+        Controls.Add(PictureBox1)
+    End Sub
+
+    'Draws each series of (x, y) points with axes; lines when joined, else dots
+    Private Sub DrawXY(ByVal xName As String, ByVal x()() As Double, ByVal y()() As Double, ByVal names() As String, ByVal joined As Boolean)
+        Dim bmp As New Bitmap(800, 600), g = Graphics.FromImage(bmp)
+        g.Clear(Color.White) : g.SmoothingMode = SmoothingMode.AntiAlias
+        Dim X0 = x.SelectMany(Function(a) a).Min, X1 = x.SelectMany(Function(a) a).Max
+        Dim Y0 = y.SelectMany(Function(a) a).Min, Y1 = y.SelectMany(Function(a) a).Max
+        If X1 = X0 Then X1 = X0 + 1
+        If Y1 = Y0 Then Y1 = Y0 + 1
+        Dim L = 80, T = 40, W = 560, H = 480
+        Dim Px = Function(v As Double) CSng(L + (v - X0) / (X1 - X0) * W)
+        Dim Py = Function(v As Double) CSng(T + H - (v - Y0) / (Y1 - Y0) * H)
+        g.DrawRectangle(Pens.Black, L, T, W, H)
+        g.DrawString(title, Font, Brushes.Black, L, 10)
+        g.DrawString(xName, Font, Brushes.Black, L + W \ 2, T + H + 22)
+        For i = 0 To 4
+            g.DrawString((X0 + (X1 - X0) * i / 4).ToString("G5"), Font, Brushes.Black, L + W * i \ 4 - 10, T + H + 4)
+            g.DrawString((Y0 + (Y1 - Y0) * i / 4).ToString("G5"), Font, Brushes.Black, 2, T + H - H * i \ 4 - 6)
+        Next
+        Dim Colors() As Color = {Color.Red, Color.Blue, Color.Green, Color.Orange, Color.Purple, Color.Brown, Color.Teal, Color.Black}
+        For s = 0 To y.Length - 1
+            Using p As New Pen(Colors(s Mod Colors.Length), 2), b As New SolidBrush(Colors(s Mod Colors.Length))
+                For i = 0 To y(s).Length - 1
+                    If joined AndAlso i > 0 Then g.DrawLine(p, Px(x(s)(i - 1)), Py(y(s)(i - 1)), Px(x(s)(i)), Py(y(s)(i)))
+                    If Not joined Then g.FillEllipse(b, Px(x(s)(i)) - 4, Py(y(s)(i)) - 4, 8, 8)
+                Next
+                g.DrawString(names(s), Font, b, L + W + 10, T + s * 16)
+            End Using
+        Next
+        PictureBox1.Image = bmp
+    End Sub
+
+    'LogL against K of all replicates from <ProjectName>.K; err = message, "" when drawn
+    Public Sub createScatterChart(ByRef err As String)
+        Dim FileName As String = ProjectPath & "\" & ProjectName & ".K"
+        If Not File.Exists(FileName) Then err = "File " & FileName & " does not exist!" : Exit Sub
+        Dim Ks As New List(Of Double), LogLs As New List(Of Double)
+        For Each aLine In File.ReadLines(FileName)
+            Dim b() As String = aLine.Split({" "c, vbTab}, StringSplitOptions.RemoveEmptyEntries)
+            Dim K, LogL As Double
+            If b.Length >= 3 AndAlso Double.TryParse(b(0), K) AndAlso Double.TryParse(b(2), LogL) Then Ks.Add(K) : LogLs.Add(LogL)
+        Next
+        If Ks.Count < 1 Then err = "No K and LogL values in file " & FileName : Exit Sub
+        DrawXY("K", {Ks.ToArray}, {LogLs.ToArray}, {"LogL"}, False)
+        err = ""
+    End Sub
+End Class
