@@ -64,6 +64,46 @@ Public Class Form5
         PictureBox1.Image = bmp
     End Sub
 
+    'One bar per row of data (labels below), a segment per column in the colours chosen in Form6
+    Public Sub StackedBarChart(ByVal labels() As String, ByVal npop As Integer)
+        TakeColors(npop)
+        Dim g As Graphics = Nothing, bmp = NewCanvas(g)
+        Dim nrow As Integer = data.GetLength(0), Wide As Single = 620.0F / nrow, H As Single = 500
+        For r = 0 To nrow - 1
+            Dim Total As Double = 0
+            For k = 0 To npop - 1 : Total += data(r, k) : Next
+            Dim Y As Single = 20 + H
+            For k = 0 To npop - 1
+                If Total <= 0 Then Exit For
+                Dim Part = CSng(H * data(r, k) / Total)
+                g.FillRectangle(PopBrush(k), 60 + r * Wide, Y - Part, Wide, Part)
+                Y -= Part
+            Next
+            If nrow <= 40 Then g.DrawString(labels(r), Font, Brushes.Black, 60 + r * Wide, 24 + H)
+        Next
+        g.DrawRectangle(Pens.Black, 60, 20, 620, H)
+        DrawLegend(g, npop)
+        PictureBox1.Image = bmp
+    End Sub
+
+    'One bar per value, from zero, with the values' range on the left
+    Public Sub BarChart(ByVal labels() As String, ByVal values() As Double)
+        Dim g As Graphics = Nothing, bmp = NewCanvas(g)
+        Dim Lo As Double = Math.Min(0, values.Min), Hi As Double = Math.Max(0, values.Max)
+        If Hi = Lo Then Hi = Lo + 1
+        Dim Wide As Single = 680.0F / values.Length, H As Single = 500
+        Dim Py = Function(v As Double) CSng(20 + H - (v - Lo) / (Hi - Lo) * H)
+        For i = 0 To values.Length - 1
+            Dim Y0 = Py(0), Y1 = Py(values(i))
+            g.FillRectangle(Brushes.SteelBlue, 90 + i * Wide + Wide * 0.1F, Math.Min(Y0, Y1), Wide * 0.8F, Math.Abs(Y1 - Y0))
+            If values.Length <= 40 Then g.DrawString(labels(i), Font, Brushes.Black, 90 + i * Wide, 24 + H)
+        Next
+        g.DrawRectangle(Pens.Black, 90, 20, 680, H)
+        g.DrawString(Hi.ToString("G5"), Font, Brushes.Black, 2, 14)
+        g.DrawString(Lo.ToString("G5"), Font, Brushes.Black, 2, 14 + H)
+        PictureBox1.Image = bmp
+    End Sub
+
     'Heat map of an n x n matrix file (a header line, then rows: label v1 .. vn); err = True on failure
     Public Sub createMigrateChart(ByVal fileName As String, ByVal n As Integer, ByVal kind As String, ByRef err As Boolean)
         err = True

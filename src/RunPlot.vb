@@ -14,7 +14,7 @@ Public Class RunPlot
     End Sub
 
     'Draws each series of (x, y) points with axes; lines when joined, else dots
-    Private Sub DrawXY(ByVal xName As String, ByVal x()() As Double, ByVal y()() As Double, ByVal names() As String, ByVal joined As Boolean)
+    Public Sub DrawXY(ByVal xName As String, ByVal x()() As Double, ByVal y()() As Double, ByVal names() As String, ByVal joined As Boolean)
         Dim bmp As New Bitmap(800, 600), g = Graphics.FromImage(bmp)
         g.Clear(Color.White) : g.SmoothingMode = SmoothingMode.AntiAlias
         Dim X0 = x.SelectMany(Function(a) a).Min, X1 = x.SelectMany(Function(a) a).Max
@@ -42,6 +42,31 @@ Public Class RunPlot
             End Using
         Next
         PictureBox1.Image = bmp
+    End Sub
+
+    'Lines of the named columns of a table file (a header line of names) against its first column; err = message, "" when drawn
+    Public Sub LineChart(ByVal fileName As String, ByVal columns() As String, ByRef err As String)
+        If Not File.Exists(fileName) Then err = "File " & fileName & " does not exist!" : Exit Sub
+        Dim Lines() As String = File.ReadAllLines(fileName).Where(Function(l) l.Trim.Length > 0).ToArray()
+        Dim Sep() As Char = {" "c, vbTab}
+        Dim Names() As String = If(Lines.Length > 0, Lines(0).Split(Sep, StringSplitOptions.RemoveEmptyEntries), {})
+        Dim Cols() As Integer = columns.Select(Function(c) Array.IndexOf(Names, c)).ToArray()
+        If Lines.Length < 2 OrElse Cols.Contains(-1) Then err = "No rows of " & String.Join(", ", columns) & " in file " & fileName : Exit Sub
+        Dim x(Lines.Length - 2) As Double, y(columns.Length - 1)() As Double
+        For s = 0 To columns.Length - 1 : ReDim y(s)(Lines.Length - 2) : Next
+        Try
+            For i = 1 To Lines.Length - 1
+                Dim b() As String = Lines(i).Split(Sep, StringSplitOptions.RemoveEmptyEntries)
+                x(i - 1) = Double.Parse(b(0), Globalization.CultureInfo.InvariantCulture)
+                For s = 0 To columns.Length - 1
+                    y(s)(i - 1) = Double.Parse(b(Cols(s)), Globalization.CultureInfo.InvariantCulture)
+                Next
+            Next
+        Catch ex As Exception
+            err = "File " & fileName & " has a malformed row: " & ex.Message : Exit Sub
+        End Try
+        DrawXY(Names(0), Enumerable.Repeat(x, columns.Length).ToArray, y, columns, True)
+        err = ""
     End Sub
 
     'LogL against K of all replicates from <ProjectName>.K; err = message, "" when drawn
