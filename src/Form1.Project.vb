@@ -7,6 +7,11 @@ Partial Public Class Form1
         End Using
     End Sub
 
+    Private Sub SimulationParametersToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SimulationParametersToolStripMenuItem.Click
+        Form7.Show()
+        Form7.Activate()
+    End Sub
+
     Private Sub CloseProjectToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloseProjectToolStripMenuItem.Click
         CloseProject()
     End Sub
