@@ -8,7 +8,7 @@ Public Class Form5
     Public data(,) As Double
     Public BarColor() As Integer 'RGB of each population, from Form6.SelectedColor
     Friend ColorDialog1 As New ColorDialog()
-    Friend PictureBox1 As New PictureBox With {.Dock = DockStyle.Fill}
+    Friend PictureBox1 As New PictureBox With {.Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.Zoom}
 
     Public Sub New()
         ClientSize = New Size(820, 620)

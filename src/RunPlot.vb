@@ -6,7 +6,7 @@ Public Class RunPlot
     Inherits System.Windows.Forms.Form
 
     Public title As String = ""
-    Friend PictureBox1 As New PictureBox With {.Dock = DockStyle.Fill}
+    Friend PictureBox1 As New PictureBox With {.Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.Zoom}
 
     Public Sub New()
         ClientSize = New Size(820, 620)
