@@ -405,7 +405,7 @@ Partial Public Class Form7
                 OutPutHandle.Close()
                 MessageBox.Show("Inputs saved to file " & ProjectParFile, "Checking & saving inputs", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                Form1.Text &= " (Project=" & ProjectName & ")"
+                If Form1.OpenProject(ProjectParFile) Then SavedParFile = ProjectParFile
                 Exit Sub
             End If 'Check the project path (2nd)
         End If 'Check the project path (1st)

@@ -241,7 +241,6 @@ Partial Class Form7
         'FrePriorListBox
         '
         Me.FrePriorListBox.FormattingEnabled = True
-        Me.FrePriorListBox.ItemHeight = 20
         Me.FrePriorListBox.Items.AddRange(New Object() {"Undefined", "Equal", "Unequal"})
         Me.FrePriorListBox.Location = New System.Drawing.Point(365, 386)
         Me.FrePriorListBox.Margin = New System.Windows.Forms.Padding(3, 5, 3, 5)
@@ -264,7 +263,6 @@ Partial Class Form7
         'RelatednessListBox
         '
         Me.RelatednessListBox.FormattingEnabled = True
-        Me.RelatednessListBox.ItemHeight = 20
         Me.RelatednessListBox.Items.AddRange(New Object() {"None", "Wang", "LynchRitland"})
         Me.RelatednessListBox.Location = New System.Drawing.Point(365, 339)
         Me.RelatednessListBox.Margin = New System.Windows.Forms.Padding(3, 5, 3, 5)
@@ -337,7 +335,6 @@ Partial Class Form7
         'SearchMethodListBox
         '
         Me.SearchMethodListBox.FormattingEnabled = True
-        Me.SearchMethodListBox.ItemHeight = 20
         Me.SearchMethodListBox.Items.AddRange(New Object() {"Assign Prob", "Relatedness"})
         Me.SearchMethodListBox.Location = New System.Drawing.Point(366, 290)
         Me.SearchMethodListBox.Margin = New System.Windows.Forms.Padding(3, 5, 3, 5)
@@ -692,7 +689,6 @@ Partial Class Form7
         'FreqDistListBox
         '
         Me.FreqDistListBox.FormattingEnabled = True
-        Me.FreqDistListBox.ItemHeight = 20
         Me.FreqDistListBox.Items.AddRange(New Object() {"Uniform frequency", "Equal frequency", "Triagular frequency", "Skewed frequency", "Highly skewed frequency"})
         Me.FreqDistListBox.Location = New System.Drawing.Point(30, 245)
         Me.FreqDistListBox.Margin = New System.Windows.Forms.Padding(3, 5, 3, 5)
@@ -705,7 +701,6 @@ Partial Class Form7
         '
         Me.ModelListBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ModelListBox.FormattingEnabled = True
-        Me.ModelListBox.ItemHeight = 20
         Me.ModelListBox.Items.AddRange(New Object() {"Admixture", "Hybridization", "Migration", "Admixture(Spatial)"})
         Me.ModelListBox.Location = New System.Drawing.Point(30, 22)
         Me.ModelListBox.Margin = New System.Windows.Forms.Padding(3, 5, 3, 5)
