@@ -34,38 +34,59 @@ Public Class Form5
         Return New SolidBrush(Color.FromArgb(255, Color.FromArgb(BarColor(k))))
     End Function
 
-    'Colour boxes with the population names at the right edge
-    Private Sub DrawLegend(ByVal g As Graphics, ByVal npop As Integer)
+    'Colour boxes with the population names (or the given names) at the right edge
+    Private Sub DrawLegend(ByVal g As Graphics, ByVal npop As Integer, Optional ByVal names() As String = Nothing)
         For k = 0 To Math.Min(npop, 40) - 1
             g.FillRectangle(PopBrush(k), 700, 20 + k * 14, 12, 12)
-            g.DrawString("Pop_" & (k + 1), Font, Brushes.Black, 716, 18 + k * 14)
+            g.DrawString(If(names Is Nothing, "Pop_" & (k + 1), names(k)), Font, Brushes.Black, 716, 18 + k * 14)
         Next
     End Sub
 
-    'One pie per row of data, a slice per population
-    Public Sub SubSamplePieChart(ByVal npop As Integer)
+    'The pie of row r of data, a slice per population, in the square of side diam at (x, y)
+    Private Sub DrawPie(ByVal g As Graphics, ByVal r As Integer, ByVal npop As Integer, ByVal x As Single, ByVal y As Single, ByVal diam As Single)
+        Dim Total As Double = 0
+        For k = 0 To npop - 1 : Total += data(r, k) : Next
+        Dim Start As Single = -90
+        For k = 0 To npop - 1
+            If Total <= 0 Then Exit For
+            Dim Sweep = CSng(360 * data(r, k) / Total)
+            g.FillPie(PopBrush(k), x, y, diam, diam, Start, Sweep)
+            Start += Sweep
+        Next
+    End Sub
+
+    'One pie per row of data, a slice per population, with the row's label at its top left when labels are given
+    Public Sub SubSamplePieChart(ByVal npop As Integer, Optional ByVal labels() As String = Nothing)
         TakeColors(npop)
         Dim g As Graphics = Nothing, bmp = NewCanvas(g)
         Dim nrow As Integer = data.GetLength(0)
         Dim PerLine As Integer = CInt(Math.Ceiling(Math.Sqrt(nrow)))
         Dim Diam As Integer = 660 \ PerLine - 10
         For r = 0 To nrow - 1
-            Dim Total As Double = 0
-            For k = 0 To npop - 1 : Total += data(r, k) : Next
-            Dim Start As Single = -90
-            For k = 0 To npop - 1
-                If Total <= 0 Then Exit For
-                Dim Sweep = CSng(360 * data(r, k) / Total)
-                g.FillPie(PopBrush(k), 10 + (r Mod PerLine) * (Diam + 10), 10 + (r \ PerLine) * (Diam + 10), Diam, Diam, Start, Sweep)
-                Start += Sweep
-            Next
+            Dim X = 10 + (r Mod PerLine) * (Diam + 10), Y = 10 + (r \ PerLine) * (Diam + 10)
+            DrawPie(g, r, npop, X, Y, Diam)
+            If labels IsNot Nothing Then g.DrawString(labels(r), Font, Brushes.Black, X, Y)
         Next
         DrawLegend(g, npop)
         PictureBox1.Image = bmp
     End Sub
 
-    'One bar per row of data (labels below), a segment per column in the colours chosen in Form6
-    Public Sub StackedBarChart(ByVal labels() As String, ByVal npop As Integer)
+    'One pie per row of data centred at its (x, y), the ranges of x and y scaled to the plot
+    Public Sub XYPieChart(ByVal x() As Double, ByVal y() As Double, ByVal npop As Integer)
+        TakeColors(npop)
+        Dim g As Graphics = Nothing, bmp = NewCanvas(g)
+        Dim X0 = x.Min, X1 = Math.Max(x.Max, X0 + 0.000001), Y0 = y.Min, Y1 = Math.Max(y.Max, Y0 + 0.000001)
+        Dim Diam = CSng(Math.Max(10, Math.Min(60, 300 / Math.Sqrt(data.GetLength(0)))))
+        For r = 0 To data.GetLength(0) - 1
+            DrawPie(g, r, npop, CSng(60 + (x(r) - X0) / (X1 - X0) * 600) - Diam / 2, CSng(540 - (y(r) - Y0) / (Y1 - Y0) * 500) - Diam / 2, Diam)
+        Next
+        g.DrawString("X " & X0.ToString("G5") & " ~ " & X1.ToString("G5") & ",  Y " & Y0.ToString("G5") & " ~ " & Y1.ToString("G5"), Font, Brushes.Black, 40, 575)
+        DrawLegend(g, npop)
+        PictureBox1.Image = bmp
+    End Sub
+
+    'One bar per row of data (labels below), a segment per column in the colours chosen in Form6; names = the columns' legend
+    Public Sub StackedBarChart(ByVal labels() As String, ByVal npop As Integer, Optional ByVal names() As String = Nothing)
         TakeColors(npop)
         Dim g As Graphics = Nothing, bmp = NewCanvas(g)
         Dim nrow As Integer = data.GetLength(0), Wide As Single = 620.0F / nrow, H As Single = 500
@@ -82,7 +103,7 @@ Public Class Form5
             If nrow <= 40 Then g.DrawString(labels(r), Font, Brushes.Black, 60 + r * Wide, 24 + H)
         Next
         g.DrawRectangle(Pens.Black, 60, 20, 620, H)
-        DrawLegend(g, npop)
+        DrawLegend(g, npop, names)
         PictureBox1.Image = bmp
     End Sub
 
