@@ -1,6 +1,4 @@
 'View results: a Table job shows a result file in Form3; a Graph job runs its Table job and charts the table it left there; a Heat map job calls createMigrateChart
-Imports System.IO
-
 Partial Public Class Form1
     'A whitespace result file, picked with the chooser, in Form3
     Private Sub ResultTable(ByVal ext As String, ByVal title As String)
@@ -87,7 +85,7 @@ Partial Public Class Form1
     'Heat map of a square matrix file; n = its size, 0 to take its number of rows
     Private Sub ResultHeatMap(ByVal ext As String, ByVal kind As String, ByVal n As Integer)
         Dim FileName = "" : ResultFileName(FileName, ext) : If FileName.Length < 1 Then Exit Sub
-        If n = 0 Then n = Math.Max(1, File.ReadLines(FileName).Count(Function(x) x.Trim.Length > 0) - 1)
+        If n = 0 Then n = Math.Max(1, IO.File.ReadLines(FileName).Count(Function(x) x.Trim.Length > 0) - 1)
         Form5.Text = kind & " heat map (File=" & FileName.Substring(FileName.LastIndexOf("\") + 1) & ")"
         Dim Err As Boolean : Form5.createMigrateChart(FileName, n, kind, Err)
         If Not Err Then ShowChart(Form5)
@@ -95,7 +93,7 @@ Partial Public Class Form1
 
     'Field f (1 = the first after the ID) of each individual's header in the data file, in any genotype format
     Private Function IndivField(ByVal f As Integer) As String()
-        Dim Lines = File.ReadAllLines(ProjectPath & "\" & ProjectDataFile).Where(Function(x) x.Trim.Length > 0).ToArray
+        Dim Lines = IO.File.ReadAllLines(ProjectPath & "\" & ProjectDataFile).Where(Function(x) x.Trim.Length > 0).ToArray
         Dim Sep() As Char = {" "c, vbTab, ","c}
         Dim Head As Integer = PopDataExist + PopFlagExist, Values(NumberIndiv - 1) As String
         For i = 0 To NumberIndiv - 1
@@ -240,5 +238,123 @@ Partial Public Class Form1
         Form5.Text = "Locus " & L & ", " & Title
         Form5.BarChart(Bars.ToArray, Values.ToArray)
         ShowChart(Form5)
+    End Sub
+
+    '----- Hybrid classes
+    Private Sub TableToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem3.Click
+        ResultTable(".Hybrid", "Individual hybrid classes")
+    End Sub
+
+    Private Sub GraphToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles GraphToolStripMenuItem4.Click
+        ResultStacked(Sub() TableToolStripMenuItem3_Click(Nothing, Nothing))
+    End Sub
+
+    Private Sub TableToolStripMenuItem7_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem7.Click
+        ResultTable(".Generation", "Individual hybrid generations")
+    End Sub
+
+    Private Sub GraphToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles GraphToolStripMenuItem8.Click
+        ResultStacked(Sub() TableToolStripMenuItem7_Click(Nothing, Nothing))
+    End Sub
+
+    Private Sub TableToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem8.Click
+        ResultTable(".Mean012", "Individual hybrid mean 0/1/2")
+    End Sub
+
+    Private Sub GraphToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles GraphToolStripMenuItem9.Click
+        ResultStacked(Sub() TableToolStripMenuItem8_Click(Nothing, Nothing))
+    End Sub
+
+    Private Sub TableToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem9.Click
+        ResultTable(".Mean12", "Individual hybrid mean 1/2")
+    End Sub
+
+    Private Sub GraphToolStripMenuItem10_Click(sender As Object, e As EventArgs) Handles GraphToolStripMenuItem10.Click
+        ResultStacked(Sub() TableToolStripMenuItem9_Click(Nothing, Nothing))
+    End Sub
+
+    '----- Migration rates and Ne
+    Private Sub TableToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem5.Click
+        ResultTable(".Migration", "Migration rates")
+    End Sub
+
+    Private Sub GraphToolStripMenuItem6_Click(sender As Object, e As EventArgs) Handles GraphToolStripMenuItem6.Click
+        ResultStacked(Sub() TableToolStripMenuItem5_Click(Nothing, Nothing))
+    End Sub
+
+    Private Sub HeatmapToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles HeatmapToolStripMenuItem2.Click
+        ResultHeatMap(".Migration", "Migration rate", 0)
+    End Sub
+
+    Private Sub NeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NeToolStripMenuItem.Click
+        ResultTable(".Ne", "Effective population sizes")
+    End Sub
+
+    Private Sub ToolStripMenuItem6_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem6.Click
+        ResultBars(Sub() NeToolStripMenuItem_Click(Nothing, Nothing))
+    End Sub
+
+    '----- Co-assignment and relatedness of individuals
+    Private Sub TableToolStripMenuItem10_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem10.Click
+        ResultTable(".CoAssign", "Co-assignment probabilities")
+    End Sub
+
+    Private Sub GraphToolStripMenuItem11_Click(sender As Object, e As EventArgs) Handles GraphToolStripMenuItem11.Click
+        ResultBars(Sub() TableToolStripMenuItem10_Click(Nothing, Nothing), "Enter the individual whose co-assignments to chart")
+    End Sub
+
+    Private Sub HeatMapToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HeatMapToolStripMenuItem.Click
+        ResultHeatMap(".CoAssign", "Co-assignment", NumberIndiv)
+    End Sub
+
+    Private Sub TableToolStripMenuItem11_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem11.Click
+        ResultTable(".Relatedness", "Pairwise relatedness")
+    End Sub
+
+    Private Sub GraphToolStripMenuItem12_Click(sender As Object, e As EventArgs) Handles GraphToolStripMenuItem12.Click
+        ResultBars(Sub() TableToolStripMenuItem11_Click(Nothing, Nothing), "Enter the individual whose relatedness to chart")
+    End Sub
+
+    Private Sub HeatMapToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles HeatMapToolStripMenuItem1.Click
+        ResultHeatMap(".Relatedness", "Relatedness", NumberIndiv)
+    End Sub
+
+    '----- Locus admixture
+    Private Sub TableToolStripMenuItem12_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem12.Click
+        ResultTable(".LocusAdmix", "Locus admixture")
+    End Sub
+
+    Private Sub GraphToolStripMenuItem13_Click(sender As Object, e As EventArgs) Handles GraphToolStripMenuItem13.Click
+        ResultStacked(Sub() TableToolStripMenuItem12_Click(Nothing, Nothing))
+    End Sub
+
+    '----- Simulated truth
+    Private Sub TableToolStripMenuItem13_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem13.Click
+        AdmixtureTable(".TrueAdmix")
+    End Sub
+
+    Private Sub BarChartToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles BarChartToolStripMenuItem1.Click
+        ResultStacked(Sub() TableToolStripMenuItem13_Click(Nothing, Nothing))
+    End Sub
+
+    Private Sub SimulatedTruePedigreeToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SimulatedTruePedigreeToolStripMenuItem1.Click
+        ResultTable(".TruePedigree", "Simulated true pedigree")
+    End Sub
+
+    '----- Imported results: STRUCTURE _f, ADMIXTURE and sNMF .Q
+    Private Sub TableToolStripMenuItem15_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem15.Click
+        AdmixtureTable("_f")
+    End Sub
+
+    Private Sub BarChartToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BarChartToolStripMenuItem.Click
+        ResultStacked(Sub() TableToolStripMenuItem15_Click(Nothing, Nothing))
+    End Sub
+
+    Private Sub TableToolStripMenuItem16_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem16.Click, TableToolStripMenuItem17.Click
+        AdmixtureTable(".Q")
+    End Sub
+
+    Private Sub BarChartToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles BarChartToolStripMenuItem2.Click, BarChartToolStripMenuItem3.Click
+        ResultStacked(Sub() TableToolStripMenuItem16_Click(Nothing, Nothing))
     End Sub
 End Class

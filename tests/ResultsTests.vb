@@ -6,6 +6,9 @@ Public Class ResultsTests
         Return String.Join(",", t.Rows(row).ItemArray.Select(Function(x) x.ToString.Trim))
     End Function
 
+    Private Const StructureF = "    2 populations assumed|Inferred ancestry of individuals:|        Label (%Miss) :  Inferred clusters|  1     ind1    (0)   :  0.900 0.100|  2     ind2    (0)   :  0.800 0.200|  3     ind3    (0)   :  0.300 0.700|  4     ind4    (0)   :  0.000 1.000"
+    Private Const Matrix4 = "Indiv_1 Indiv_2 Indiv_3 Indiv_4|Indiv_1 1 0 0 0|Indiv_2 0 1 0.9 0|Indiv_3 0 0.9 1 0|Indiv_4 0 0 0 1"
+
     Private Shared Sub Click(ByVal main As Form1, ByVal item As String)
         CType(GetType(Form1).GetProperty(item, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main), ToolStripMenuItem).PerformClick()
     End Sub
@@ -35,6 +38,20 @@ Public Class ResultsTests
     <InlineData("PopulationFstToolStripMenuItem", "proj_R1.PopFst", "Pop_1 Pop_2|Pop_1 0 0.3|Pop_2 0.3 0", "Pop_2,0.3,0")>
     <InlineData("AlleleFreTabToolStripMenuItem", "proj_R1.Freq", "Locus Allele Pop_1 Pop_2|1 1 0.6 0.2|1 2 0.4 0.8", "1,2,0.4,0.8")>
     <InlineData("TableToolStripMenuItem6", "proj_R1.Indivffst", "0.5 0.1|0.1 0.3|0.2 0.2|0 0.1", "2,0.1,0.3")>
+    <InlineData("TableToolStripMenuItem3", "proj_R1.Hybrid", "Indiv P F1 F2 B F3 F4|1 1 0 0 0 0 0|2 0.5 0.5 0 0 0 0", "2,0.5,0.5,0,0,0,0")>
+    <InlineData("TableToolStripMenuItem7", "proj_R1.Generation", "Indiv G0 G1 G2 G3|1 1 0 0 0|2 0 1 0 0", "2,0,1,0,0")>
+    <InlineData("TableToolStripMenuItem8", "proj_R1.Mean012", "Indiv 0 1 2|1 0.2 0.3 0.5|2 0.1 0.1 0.8", "2,0.1,0.1,0.8")>
+    <InlineData("TableToolStripMenuItem9", "proj_R1.Mean12", "Indiv P1 P2|1 0.2 0.8|2 0.6 0.4", "2,0.6,0.4")>
+    <InlineData("TableToolStripMenuItem5", "proj_R1.Migration", "Pop_1 Pop_2|Pop_1 0.9 0.1|Pop_2 0.2 0.8", "Pop_2,0.2,0.8")>
+    <InlineData("NeToolStripMenuItem", "proj_R1.Ne", "Pop Ne|Pop_1 50|Pop_2 80", "Pop_2,80")>
+    <InlineData("TableToolStripMenuItem10", "proj.CoAssign", "Indiv_1 Indiv_2|Indiv_1 1 0.2|Indiv_2 0.2 1", "Indiv_2,0.2,1")>
+    <InlineData("TableToolStripMenuItem11", "proj.Relatedness", "Indiv_1 Indiv_2|Indiv_1 1 0.5|Indiv_2 0.5 1", "Indiv_2,0.5,1")>
+    <InlineData("TableToolStripMenuItem12", "proj_R1.LocusAdmix", "Locus Pop_1 Pop_2|1 0.5 0.5|2 0.7 0.3", "2,0.7,0.3")>
+    <InlineData("SimulatedTruePedigreeToolStripMenuItem1", "proj.TruePedigree", "Indiv Father Mother Pop|1 0 0 1|2 0 0 2", "2,0,0,2")>
+    <InlineData("TableToolStripMenuItem13", "proj.TrueAdmix", "1 0|0.5 0.5|0 1|0.25 0.75", "2,0.5,0.5")>
+    <InlineData("TableToolStripMenuItem15", "run_1_f", StructureF, "2,0.8,0.2")>
+    <InlineData("TableToolStripMenuItem16", "proj.2.Q", "0.9 0.1|0.8 0.2|0.3 0.7|0 1", "2,0.8,0.2")>
+    <InlineData("TableToolStripMenuItem17", "snmf.2.Q", "0.9 0.1|0.8 0.2|0.3 0.7|0 1", "2,0.8,0.2")>
     Public Sub TableJobsShowTheirFile(ByVal item As String, ByVal name As String, ByVal content As String, ByVal row1 As String)
         Run(Sub(Main)
                 OpenThroughMenu(Main, MakeProject(0))
@@ -43,6 +60,47 @@ Public Class ResultsTests
                 Assert.True(Forms.Form3.Visible)
                 Assert.Contains("(File=" & name & ")", Forms.Form3.Text)
                 Assert.Equal(row1, Cells(Forms.Form3.workTable, 1))
+            End Sub)
+    End Sub
+
+    'Rows of proportions as stacked bars; Form6 labels the colours P, F1, ... for the hybrid charts
+    <Theory>
+    <InlineData("GraphToolStripMenuItem4", "proj_R1.Hybrid", "Indiv P F1 F2 B F3 F4|1 1 0 0 0 0 0|2 0.5 0.5 0 0 0 0", "0.5,0.5,0,0,0,0", "P")>
+    <InlineData("GraphToolStripMenuItem8", "proj_R1.Generation", "Indiv G0 G1 G2 G3|1 1 0 0 0|2 0 1 0 0", "0,1,0,0", "P")>
+    <InlineData("GraphToolStripMenuItem9", "proj_R1.Mean012", "Indiv 0 1 2|1 0.2 0.3 0.5|2 0.1 0.1 0.8", "0.1,0.1,0.8", "P")>
+    <InlineData("GraphToolStripMenuItem10", "proj_R1.Mean12", "Indiv P1 P2|1 0.2 0.8|2 0.6 0.4", "0.6,0.4", "P")>
+    <InlineData("GraphToolStripMenuItem6", "proj_R1.Migration", "Pop_1 Pop_2|Pop_1 0.9 0.1|Pop_2 0.2 0.8", "0.2,0.8", "1")>
+    <InlineData("GraphToolStripMenuItem13", "proj_R1.LocusAdmix", "Locus Pop_1 Pop_2|1 0.5 0.5|2 0.7 0.3", "0.7,0.3", "1")>
+    <InlineData("BarChartToolStripMenuItem1", "proj.TrueAdmix", "1 0|0.5 0.5|0 1|0.25 0.75", "0.5,0.5", "1")>
+    <InlineData("BarChartToolStripMenuItem", "run_1_f", StructureF, "0.8,0.2", "1")>
+    <InlineData("BarChartToolStripMenuItem2", "proj.2.Q", "0.9 0.1|0.8 0.2|0.3 0.7|0 1", "0.8,0.2", "1")>
+    <InlineData("BarChartToolStripMenuItem3", "snmf.2.Q", "0.9 0.1|0.8 0.2|0.3 0.7|0 1", "0.8,0.2", "1")>
+    Public Sub StackedJobsChartTheRows(ByVal item As String, ByVal name As String, ByVal content As String, ByVal row1 As String, ByVal color1 As String)
+        Run(Sub(Main)
+                OpenThroughMenu(Main, MakeProject(0))
+                Dim Buttons As New List(Of String)
+                Answer(Pick(MakeFile("proj" & name, content.Split("|"c))), Sub(f)
+                                                                             Buttons.AddRange(f.Controls.OfType(Of Button).Select(Function(b) b.Text))
+                                                                             Colors()(f)
+                                                                         End Sub)
+                Click(Main, item)
+                Dim D = Forms.Form5.data
+                Assert.Equal(row1, String.Join(",", Enumerable.Range(0, D.GetLength(1)).Select(Function(k) Math.Round(D(1, k), 6))))
+                Assert.Contains(color1, Buttons)
+                Assert.True(Forms.Form5.Visible)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub QFileWithAShortRowGivesAMessage()
+        Run(Sub(Main)
+                OpenThroughMenu(Main, MakeProject(0))
+                Dim Q = MakeFile("proj\proj.2.Q", "0.9 0.1", "0.8", "0.3 0.7", "0 1")
+                Answer(Pick(Q), Ok(), Pick(Q), Ok())
+                Main.TableToolStripMenuItem16.PerformClick()
+                Main.BarChartToolStripMenuItem3.PerformClick()
+                Assert.All(Messages, Sub(m) Assert.EndsWith("Row 2 is short!", m))
+                Assert.False(Forms.Form3.Visible Or Forms.Form5.Visible)
             End Sub)
     End Sub
 
@@ -114,6 +172,9 @@ Public Class ResultsTests
     <InlineData("GraphToolStripMenuItem2", "proj_R1.LocusFst", "Locus Fst|1 0.1|2 0.3|3 0.2", Nothing)>
     <InlineData("GraphToolStripMenuItem3", "proj_R1.LocusFis", "Locus Fis|1 -0.1|2 0.3|3 0.2", Nothing)>
     <InlineData("GraphToolStripMenuItem7", "proj_R1.Indivffst", "0.5 0.1|0.1 0.3|0.2 0.2|0 0.1", "2")>
+    <InlineData("ToolStripMenuItem6", "proj_R1.Ne", "Pop Ne|Pop_1 50|Pop_2 80", Nothing)>
+    <InlineData("GraphToolStripMenuItem11", "proj.CoAssign", Matrix4, "2")>
+    <InlineData("GraphToolStripMenuItem12", "proj.Relatedness", Matrix4, "2")>
     Public Sub BarJobsChartOneColumn(ByVal item As String, ByVal name As String, ByVal content As String, ByVal column As String)
         Run(Sub(Main)
                 OpenThroughMenu(Main, MakeProject(0))
@@ -121,7 +182,7 @@ Public Class ResultsTests
                 Answer(Pick(MakeFile("proj\" & name, Lines)))
                 If column IsNot Nothing Then Answer(Type(column))
                 Click(Main, item)
-                Dim W = 680 / Lines.Count(Function(l) Char.IsDigit(l(0)))
+                Dim W = 680 / Forms.Form3.workTable.Rows.Count
                 Assert.Equal(Drawing.Color.SteelBlue.ToArgb And &HFFFFFF, Pixel(Forms.Form5, CInt(90 + 1.5 * W), 22))
                 Assert.Equal(&HFFFFFF, Pixel(Forms.Form5, CInt(90 + 0.5 * W), 22))
             End Sub)
@@ -146,6 +207,9 @@ Public Class ResultsTests
     'A square matrix whose largest value is in row 1, column 2 (the red cell); then a matrix with a value too many in each row
     <Theory>
     <InlineData("ToolStripMenuItem8", "proj_R1.PopFst", 2)>
+    <InlineData("HeatmapToolStripMenuItem2", "proj_R1.Migration", 3)>
+    <InlineData("HeatMapToolStripMenuItem", "proj.CoAssign", 4)>
+    <InlineData("HeatMapToolStripMenuItem1", "proj.Relatedness", 4)>
     Public Sub HeatMapJobsDrawTheMatrix(ByVal item As String, ByVal name As String, ByVal n As Integer)
         Run(Sub(Main)
                 OpenThroughMenu(Main, MakeProject(0))
@@ -165,10 +229,12 @@ Public Class ResultsTests
     Public Sub CancelledChooserAndMalformedTable()
         Run(Sub(Main)
                 OpenThroughMenu(Main, MakeProject(0))
-                Answer(Pick(Nothing), Pick(Nothing), Pick(Nothing))
+                Answer(Pick(Nothing), Pick(Nothing), Pick(Nothing), Pick(Nothing), Pick(Nothing))
                 Main.TableToolStripMenuItem1.PerformClick()
                 Main.GraphToolStripMenuItem2.PerformClick()
                 Main.GraphToolStripMenuItem.PerformClick()
+                Main.BarChartToolStripMenuItem2.PerformClick()
+                Main.HeatMapToolStripMenuItem.PerformClick()
                 Assert.False(Forms.Form3.Visible Or Forms.Form5.Visible)
                 Answer(Pick(MakeFile("proj\proj_R1.LocusFst", "Locus Fst", "1 0.1", "2 x")), Ok())
                 Main.GraphToolStripMenuItem2.PerformClick()
