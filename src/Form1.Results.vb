@@ -6,11 +6,11 @@ Partial Public Class Form1
         showTable(FileName, title, title)
     End Sub
 
-    'Runs a Table job and returns the title of the table it showed, "" when it was cancelled or failed
+    'Runs a Table job for its table, then hides it; returns the table's title, "" when it was cancelled or failed
     Private Function TableJob(ByVal job As Action) As String
         Dim Old = Form3.Text : Form3.Text = ""
         job()
-        If Form3.Text.Contains("(File=") Then Return Form3.Text
+        If Form3.Text.Contains("(File=") Then Form3.Hide() : Return Form3.Text
         Form3.Text = Old : Return ""
     End Function
 
