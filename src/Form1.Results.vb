@@ -227,7 +227,7 @@ Partial Public Class Form1
         Dim L As Object = Nothing
         myInputBoxInt(L, "Enter the locus (1~" & NumberLoci & ")", "Allele frequencies of a locus", "1", 1, NumberLoci)
         If L = "" Then Exit Sub
-        Dim Rows = Enumerable.Range(0, Labels.Length).Where(Function(i) Val(Labels(i)) = Val(L)).ToArray
+        Dim Rows = Enumerable.Range(0, Labels.Length).Where(Function(i) Labels(i) = L OrElse Labels(i) = "Locus_" & L).ToArray
         If Rows.Length < 1 OrElse Names.Length < 2 Then MsgBox("No allele frequencies of locus " & L & " in the table " & Title, MsgBoxStyle.Exclamation) : Exit Sub
         Dim Bars As New List(Of String), Values As New List(Of Double)
         For k = 1 To Names.Length - 1

@@ -192,7 +192,7 @@ Public Class ResultsTests
     Public Sub AlleleFrequencyGraphAsksALocusInRange()
         Run(Sub(Main)
                 OpenThroughMenu(Main, MakeProject(0))
-                Dim Freq = MakeFile("proj\proj_R1.Freq", "Locus Allele Pop_1 Pop_2", "1 1 0.6 0.2", "1 2 0.4 0.8", "2 1 1 0.5", "2 2 0 0.5")
+                Dim Freq = MakeFile("proj\proj_R1.Freq", "Locus Allele Pop_1 Pop_2", "Locus_1 1 0.6 0.2", "Locus_1 2 0.4 0.8", "2 1 1 0.5", "2 2 0 0.5")
                 Answer(Pick(Freq), Type("9"), Ok(), Type("1"))
                 Main.GraphToolStripMenuItem1.PerformClick()
                 Assert.Equal("Input out of the range [1, 3]!", Messages(0))
