@@ -59,10 +59,6 @@ Partial Public Class Form1
             MsgBox(ErrStr) : Exit Sub
         End If
         RunPlot.Text = "Run-time plot (File=" & ProjectName & Ext & ")"
-        With RunPlot
-            .Show()
-            If .WindowState = FormWindowState.Minimized Then : .WindowState = FormWindowState.Normal : End If
-            .Activate()
-        End With
+        ShowChart(RunPlot)
     End Sub
 End Class
