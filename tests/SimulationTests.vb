@@ -104,4 +104,24 @@ Public Class SimulationTests
                 Assert.Equal(0, F.DataGridView1.RowCount)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SimulateGenotypeDataRunsTheEngineOnTheSavedProject()
+        Run(Sub(Main)
+                Dim F = Fill(Main, 0)
+                F.TabControl1.SelectedTab = F.TabPage2
+                Answer(Pick(MakeFile("fst.txt", "Size Fst", "3 0.05", "4 0.1")))
+                F.AdmixFstLoad.PerformClick()
+                F.AdmixFre.Text = "0.3"
+                Save(F)
+                Answer(Ok())
+                F.Button1.PerformClick()
+                Dim Until = Now.AddSeconds(30)
+                Do While Messages.Count < 2 AndAlso Now < Until : Application.DoEvents() : Threading.Thread.Sleep(20) : Loop
+                Assert.Contains("has ended", Messages(1))
+                Assert.Equal(7, File.ReadAllLines(Path.Combine(Root, "sim", "sim.dat")).Length)
+                Assert.Equal(7, File.ReadAllLines(Path.Combine(Root, "sim", "sim.TrueAdmix")).Length)
+                Assert.True(File.Exists(Path.Combine(Root, "sim", "sim_R1.txt")))
+            End Sub)
+    End Sub
 End Class
