@@ -2,7 +2,7 @@
 Partial Public Class Form1
     'VCF: each sample an individual, each variant line a locus, written in genotype format 1
     Private Sub ConvertToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConvertToolStripMenuItem.Click
-        Dim InFile As String = ConvertFileName("VCF files (*.vcf)|*.vcf")
+        Dim InFile As String = "" : ResultFileName(InFile, ".vcf")
         If InFile = "" Then Exit Sub
         Dim Samples() As String = {}, Loci As New List(Of Char())
         For Each aLine In IO.File.ReadLines(InFile)
@@ -37,7 +37,7 @@ Partial Public Class Form1
 
     'PED: family, individual, father, mother, sex, phenotype, two alleles per locus; written in genotype format 0
     Private Sub Ped2DatToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Ped2DatToolStripMenuItem.Click
-        Dim InFile As String = ConvertFileName("PED files (*.ped)|*.ped")
+        Dim InFile As String = "" : ResultFileName(InFile, ".ped")
         If InFile = "" Then Exit Sub
         Dim Lines As New List(Of String), NumLoci As Integer = 0
         Dim Code = Function(a As String) If(a.Length = 1 AndAlso "ACGT".Contains(a.ToUpper), CStr("ACGT".IndexOf(a.ToUpper) + 1), a)
@@ -53,12 +53,6 @@ Partial Public Class Form1
         Next
         WriteDat(InFile, Lines, Lines.Count, NumLoci, 0)
     End Sub
-
-    Private Function ConvertFileName(ByVal filter As String) As String
-        Using dlg As New OpenFileDialog With {.Title = "Convert to Dat", .Filter = filter, .InitialDirectory = CurrentDir}
-            Return If(dlg.ShowDialog() = DialogResult.OK, dlg.FileName, "")
-        End Using
-    End Function
 
     'Writes <name>.dat beside the input file and tells what New project needs to know of it
     Private Sub WriteDat(ByVal inFile As String, ByVal lines As List(Of String), ByVal nind As Integer, ByVal nloci As Integer, ByVal format As Integer)
