@@ -81,7 +81,7 @@ Module Module1
             For L = L + 1 To Lines.Length - 1
                 If Trim(Lines(L)).Length < 1 Then Exit For
                 Dim p As Integer = Lines(L).IndexOf(":")
-                If p < 0 OrElse Lines(L).Length < p + 1 + 6 * npop Then ErrMsg = "Row " & nind + 1 & " is short!" : Exit For
+                If p < 0 OrElse Lines(L).Length < p + 2 + 6 * npop Then ErrMsg = "Row " & nind + 1 & " is short!" : Exit For
                 nind += 1
             Next
         Else

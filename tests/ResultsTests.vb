@@ -99,6 +99,8 @@ Public Class ResultsTests
                 Answer(Pick(Q), Ok(), Pick(Q), Ok())
                 Main.TableToolStripMenuItem16.PerformClick()
                 Main.BarChartToolStripMenuItem3.PerformClick()
+                Answer(Pick(MakeFile("proj\run_1_f", StructureF.Replace("0.800 0.200", "0.800 0.20").Split("|"c))), Ok())
+                Main.TableToolStripMenuItem15.PerformClick()
                 Assert.All(Messages, Sub(m) Assert.EndsWith("Row 2 is short!", m))
                 Assert.False(Forms.Form3.Visible Or Forms.Form5.Visible)
             End Sub)
