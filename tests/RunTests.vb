@@ -2,7 +2,7 @@ Imports PopCluster
 
 Public Class RunTests
     'Pumps the UI until the run's end message has been answered
-    Private Shared Sub WaitForEnd()
+    Friend Shared Sub WaitForEnd()
         Dim Until = Now.AddSeconds(30)
         Do While Messages.Count = 0
             If Now > Until Then Throw New TimeoutException("The run did not end")

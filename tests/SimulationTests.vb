@@ -115,10 +115,10 @@ Public Class SimulationTests
                 F.AdmixFre.Text = "0.3"
                 Save(F)
                 Answer(Ok())
+                Messages.Clear()
                 F.Button1.PerformClick()
-                Dim Until = Now.AddSeconds(30)
-                Do While Messages.Count < 2 AndAlso Now < Until : Application.DoEvents() : Threading.Thread.Sleep(20) : Loop
-                Assert.Contains("has ended", Messages(1))
+                RunTests.WaitForEnd()
+                Assert.Contains("has ended", Messages(0))
                 Assert.Equal(7, File.ReadAllLines(Path.Combine(Root, "sim", "sim.dat")).Length)
                 Assert.Equal(7, File.ReadAllLines(Path.Combine(Root, "sim", "sim.TrueAdmix")).Length)
                 Assert.True(File.Exists(Path.Combine(Root, "sim", "sim_R1.txt")))
