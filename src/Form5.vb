@@ -61,7 +61,7 @@ Public Class Form5
         Dim g As Graphics = Nothing, bmp = NewCanvas(g)
         Dim nrow As Integer = data.GetLength(0)
         Dim PerLine As Integer = CInt(Math.Ceiling(Math.Sqrt(nrow)))
-        Dim Diam As Integer = 660 \ PerLine - 10
+        Dim Diam As Integer = 580 \ PerLine - 10
         For r = 0 To nrow - 1
             Dim X = 10 + (r Mod PerLine) * (Diam + 10), Y = 10 + (r \ PerLine) * (Diam + 10)
             DrawPie(g, r, npop, X, Y, Diam)

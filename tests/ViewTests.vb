@@ -92,7 +92,7 @@ Public Class ViewTests
                 Assert.Equal(1.7, F5.data(0, 0), 6)
                 Assert.Equal(1.3, F5.data(0, 1), 6)
                 Dim Pie = CType(F5.PictureBox1.Image, Drawing.Bitmap)
-                Dim At = Function(deg As Double) Pie.GetPixel(335 + CInt(200 * Math.Cos(deg * Math.PI / 180)), 335 + CInt(200 * Math.Sin(deg * Math.PI / 180))).ToArgb And &HFFFFFF
+                Dim At = Function(deg As Double) Pie.GetPixel(295 + CInt(200 * Math.Cos(deg * Math.PI / 180)), 295 + CInt(200 * Math.Sin(deg * Math.PI / 180))).ToArgb And &HFFFFFF
                 Assert.Equal(F5.BarColor(0), At(10))
                 Assert.Equal(F5.BarColor(1), At(200))
             End Sub)
