@@ -250,7 +250,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TableToolStripMenuItem7_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem7.Click
-        ResultTable(".Generation", "Individual hybrid generations")
+        ResultTable(".Generation", "Individual generations")
     End Sub
 
     Private Sub GraphToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles GraphToolStripMenuItem8.Click
@@ -258,7 +258,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TableToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem8.Click
-        ResultTable(".Mean012", "Individual hybrid mean 0/1/2")
+        ResultTable(".Mean012", "Individual mean 0/1/2")
     End Sub
 
     Private Sub GraphToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles GraphToolStripMenuItem9.Click
@@ -266,7 +266,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TableToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem9.Click
-        ResultTable(".Mean12", "Individual hybrid mean 1/2")
+        ResultTable(".Mean12", "Individual mean 1/2")
     End Sub
 
     Private Sub GraphToolStripMenuItem10_Click(sender As Object, e As EventArgs) Handles GraphToolStripMenuItem10.Click

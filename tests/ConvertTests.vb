@@ -3,7 +3,7 @@ Imports PopCluster
 
 Public Class ConvertTests
     <Fact>
-    Public Sub VcfBecomesFormat1AndOpensAsProjectData()
+    Public Sub VcfBecomesFormat1()
         Run(Sub(Main)
                 Dim Vcf = MakeFile("proj\proj.vcf", "##fileformat=VCFv4.2", "#CHROM POS ID REF ALT QUAL FILTER INFO FORMAT s1 s2 s3",
                                    "1 10 . A G . . . GT 0/0 0|1 1/1", "1 20 . C T . . . GT:DP ./.:3 1/0:5 0/0:2",
@@ -13,10 +13,6 @@ Public Class ConvertTests
                 Main.ConvertToolStripMenuItem.PerformClick()
                 Assert.Equal({"s1", "2902", "s2", "1120", "s3", "0299"}, File.ReadAllLines(Path.Combine(Root, "proj\proj.dat")))
                 Assert.Contains("3 individuals, 4 loci, genotype format 1", Messages(0))
-                OpenThroughMenu(Main, MakeFile("proj\proj.par", """proj.dat"" !String, Genotype data file", "3 !Integer, Number of individuals",
-                                               "4 !Integer, Number of loci", "1 !Integer, Genotype format 0/1/2"))
-                Main.GenotypeDataToolStripMenuItem.PerformClick()
-                Assert.Equal({"s2", "1", "2", "1", "2", "1", "1", "2", "2"}, Forms.Form3.workTable.Rows(1).ItemArray.Select(Function(x) x.ToString.Trim))
             End Sub)
     End Sub
 

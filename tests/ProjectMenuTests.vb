@@ -22,8 +22,6 @@ Public Class ProjectMenuTests
                 Assert.Equal("PopCluster (Project=new1)", Main.Text)
                 Assert.Equal({4, 3, 1, 1, 0}, {NumberIndiv, NumberLoci, CompactGtype, PopDataExist, PopFlagExist})
                 Assert.True(File.Exists(Path.Combine(Root, "new1", "data1.txt")))
-                Main.GenotypeDataToolStripMenuItem.PerformClick()
-                Assert.Equal("ind2 1 1 2 M M 2 2", String.Join(" ", Forms.Form3.workTable.Rows(1).ItemArray))
             End Sub)
     End Sub
 

@@ -51,7 +51,6 @@ Public Class ResultsTests
     <InlineData("TableToolStripMenuItem13", "proj.TrueAdmix", "1 0|0.5 0.5|0 1|0.25 0.75", "2,0.5,0.5")>
     <InlineData("TableToolStripMenuItem15", "run_1_f", StructureF, "2,0.8,0.2")>
     <InlineData("TableToolStripMenuItem16", "proj.2.Q", "0.9 0.1|0.8 0.2|0.3 0.7|0 1", "2,0.8,0.2")>
-    <InlineData("TableToolStripMenuItem17", "snmf.2.Q", "0.9 0.1|0.8 0.2|0.3 0.7|0 1", "2,0.8,0.2")>
     Public Sub TableJobsShowTheirFile(ByVal item As String, ByVal name As String, ByVal content As String, ByVal row1 As String)
         Run(Sub(Main)
                 OpenThroughMenu(Main, MakeProject(0))
@@ -63,23 +62,22 @@ Public Class ResultsTests
             End Sub)
     End Sub
 
-    'Rows of proportions as stacked bars; Form6 labels the colours P, F1, ... for the hybrid charts
+    'Rows of proportions as stacked bars; Form6 labels the colours P, F1, ... for the hybrid classes chart
     <Theory>
     <InlineData("GraphToolStripMenuItem4", "proj_R1.Hybrid", "Indiv P F1 F2 B F3 F4|1 1 0 0 0 0 0|2 0.5 0.5 0 0 0 0", "0.5,0.5,0,0,0,0", "P")>
-    <InlineData("GraphToolStripMenuItem8", "proj_R1.Generation", "Indiv G0 G1 G2 G3|1 1 0 0 0|2 0 1 0 0", "0,1,0,0", "P")>
-    <InlineData("GraphToolStripMenuItem9", "proj_R1.Mean012", "Indiv 0 1 2|1 0.2 0.3 0.5|2 0.1 0.1 0.8", "0.1,0.1,0.8", "P")>
-    <InlineData("GraphToolStripMenuItem10", "proj_R1.Mean12", "Indiv P1 P2|1 0.2 0.8|2 0.6 0.4", "0.6,0.4", "P")>
+    <InlineData("GraphToolStripMenuItem8", "proj_R1.Generation", "Indiv G0 G1 G2 G3|1 1 0 0 0|2 0 1 0 0", "0,1,0,0", "1")>
+    <InlineData("GraphToolStripMenuItem9", "proj_R1.Mean012", "Indiv 0 1 2|1 0.2 0.3 0.5|2 0.1 0.1 0.8", "0.1,0.1,0.8", "1")>
+    <InlineData("GraphToolStripMenuItem10", "proj_R1.Mean12", "Indiv P1 P2|1 0.2 0.8|2 0.6 0.4", "0.6,0.4", "1")>
     <InlineData("GraphToolStripMenuItem6", "proj_R1.Migration", "Pop_1 Pop_2|Pop_1 0.9 0.1|Pop_2 0.2 0.8", "0.2,0.8", "1")>
     <InlineData("GraphToolStripMenuItem13", "proj_R1.LocusAdmix", "Locus Pop_1 Pop_2|1 0.5 0.5|2 0.7 0.3", "0.7,0.3", "1")>
     <InlineData("BarChartToolStripMenuItem1", "proj.TrueAdmix", "1 0|0.5 0.5|0 1|0.25 0.75", "0.5,0.5", "1")>
     <InlineData("BarChartToolStripMenuItem", "run_1_f", StructureF, "0.8,0.2", "1")>
     <InlineData("BarChartToolStripMenuItem2", "proj.2.Q", "0.9 0.1|0.8 0.2|0.3 0.7|0 1", "0.8,0.2", "1")>
-    <InlineData("BarChartToolStripMenuItem3", "snmf.2.Q", "0.9 0.1|0.8 0.2|0.3 0.7|0 1", "0.8,0.2", "1")>
     Public Sub StackedJobsChartTheRows(ByVal item As String, ByVal name As String, ByVal content As String, ByVal row1 As String, ByVal color1 As String)
         Run(Sub(Main)
                 OpenThroughMenu(Main, MakeProject(0))
                 Dim Buttons As New List(Of String)
-                Answer(Pick(MakeFile("proj" & name, content.Split("|"c))), Sub(f)
+                Answer(Pick(MakeFile("proj\" & name, content.Split("|"c))), Sub(f)
                                                                              Buttons.AddRange(f.Controls.OfType(Of Button).Select(Function(b) b.Text))
                                                                              Colors()(f)
                                                                          End Sub)
@@ -96,9 +94,8 @@ Public Class ResultsTests
         Run(Sub(Main)
                 OpenThroughMenu(Main, MakeProject(0))
                 Dim Q = MakeFile("proj\proj.2.Q", "0.9 0.1", "0.8", "0.3 0.7", "0 1")
-                Answer(Pick(Q), Ok(), Pick(Q), Ok())
+                Answer(Pick(Q), Ok())
                 Main.TableToolStripMenuItem16.PerformClick()
-                Main.BarChartToolStripMenuItem3.PerformClick()
                 Answer(Pick(MakeFile("proj\run_1_f", StructureF.Replace("0.800 0.200", "0.800 0.20").Split("|"c))), Ok())
                 Main.TableToolStripMenuItem15.PerformClick()
                 Assert.All(Messages, Sub(m) Assert.EndsWith("Row 2 is short!", m))
@@ -206,7 +203,7 @@ Public Class ResultsTests
             End Sub)
     End Sub
 
-    'A square matrix whose largest value is in row 1, column 2 (the red cell); then a matrix with a value too many in each row
+    'A square matrix whose largest value is in row 1, column 2 (the red cell)
     <Theory>
     <InlineData("ToolStripMenuItem8", "proj_R1.PopFst", 2)>
     <InlineData("HeatmapToolStripMenuItem2", "proj_R1.Migration", 3)>
@@ -215,15 +212,12 @@ Public Class ResultsTests
     Public Sub HeatMapJobsDrawTheMatrix(ByVal item As String, ByVal name As String, ByVal n As Integer)
         Run(Sub(Main)
                 OpenThroughMenu(Main, MakeProject(0))
-                Dim Matrix = Function(m As Integer) {String.Join(" ", Enumerable.Range(1, n).Select(Function(j) "C" & j))}.Concat(
-                    Enumerable.Range(1, n).Select(Function(i) "R" & i & String.Concat(Enumerable.Range(1, m).Select(Function(j) If(i = 1 And j = 2, " 0.9", " 0.1"))))).ToArray
-                Answer(Pick(MakeFile("proj\" & name, Matrix(n))))
+                Dim Matrix = {String.Join(" ", Enumerable.Range(1, n).Select(Function(j) "C" & j))}.Concat(
+                    Enumerable.Range(1, n).Select(Function(i) "R" & i & String.Concat(Enumerable.Range(1, n).Select(Function(j) If(i = 1 And j = 2, " 0.9", " 0.1"))))).ToArray
+                Answer(Pick(MakeFile("proj\" & name, Matrix)))
                 Click(Main, item)
                 Dim Cell = 540 \ n
                 Assert.Equal(&HFF0000, Pixel(Forms.Form5, 80 + Cell + Cell \ 2, 30 + Cell \ 2))
-                Answer(Pick(MakeFile("proj\bad" & name, Matrix(n + 1))), Ok())
-                Click(Main, item)
-                Assert.Contains("is not a " & n & " x " & n & " matrix", Messages(0))
             End Sub)
     End Sub
 

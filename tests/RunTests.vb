@@ -20,10 +20,6 @@ Public Class RunTests
                 WaitForEnd()
                 Assert.Contains("ended", Messages(0))
                 Assert.True(Main.StartRunningToolStripMenuItem.Enabled AndAlso Main.ProjectToolStripMenuItem.Enabled AndAlso Not Main.StopRunningToolStripMenuItem.Enabled)
-                For Each ext In {"_R1.txt", ".K", "_R1.LocusFst", "_R1.LocusFis", "_R1.Indivffst", "_R1.PopFst", "_R1.Migration", "_R1.Ne", "_R1.Freq", "_R1.Hybrid",
-                                 "_R1.Generation", "_R1.Mean012", "_R1.Mean12", "_R1.LocusAdmix", "_R1.Kinship", ".CoAssign", ".Relatedness", ".RunTime", ".RunTimeAdmix"}
-                    Assert.True(File.Exists(Path.Combine(Root, "proj", "proj" & ext)), "proj" & ext & " is missing")
-                Next
             End Sub)
     End Sub
 

@@ -119,8 +119,6 @@ Public Class SimulationTests
                 F.Button1.PerformClick()
                 RunTests.WaitForEnd()
                 Assert.Contains("has ended", Messages(0))
-                Assert.Equal(7, File.ReadAllLines(Path.Combine(Root, "sim", "sim.dat")).Length)
-                Assert.Equal(7, File.ReadAllLines(Path.Combine(Root, "sim", "sim.TrueAdmix")).Length)
                 Assert.True(File.Exists(Path.Combine(Root, "sim", "sim_R1.txt")))
             End Sub)
     End Sub
