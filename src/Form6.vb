@@ -230,12 +230,13 @@ Public Class Form6
                 ' as -65536.
                 Savingnames = Savingnames & ColorBtn(j).BackColor.ToArgb() & " "
             Next
+            ' ".color" is added to a chosen name that lacks it, and an existing file is replaced.
+            Dim ColorFile As String = SaveFileDialog1.FileName
+            If Not ColorFile.EndsWith(".color") Then ColorFile += ".color"
             Try
-                ' ".color" is always appended to the chosen name, and the text is appended to any
-                ' existing file.
-                My.Computer.FileSystem.WriteAllText(SaveFileDialog1.FileName + ".color", Savingnames, True)
+                My.Computer.FileSystem.WriteAllText(ColorFile, Savingnames, False)
             Catch ex As Exception
-                MsgBox("Error saving colors to file " + SaveFileDialog1.FileName + ".color" + vbCrLf + "The file is in use & cannot be changed.")
+                MsgBox("Error saving colors to file " + ColorFile + vbCrLf + "The file is in use & cannot be changed.")
 
             End Try
         End If

@@ -89,6 +89,31 @@ Public Class ResultsTests
             End Sub)
     End Sub
 
+    'Form6 saves the colours over a scheme file chosen again by its full name, and loads them back
+    <Fact>
+    Public Sub SavedColourSchemeLoadsBack()
+        Run(Sub(Main)
+                OpenThroughMenu(Main, MakeProject(0))
+                Dim Report = MakeReport(), Scheme = Path.Combine(Root, "scheme")
+                Dim Later As Func(Of Action(Of Form), Action(Of Form)) = Function(a) Sub(f) f.BeginInvoke(Sub() a(f)) 'after the answer, so that its dialogs are answered too
+                Dim Paint As Func(Of Integer, Integer, Action(Of Form)) = Function(c1, c2) Later(Sub(f)
+                                                                                                       f.Controls.OfType(Of Button).First(Function(b) b.Text = "1").BackColor = Drawing.Color.FromArgb(c1)
+                                                                                                       f.Controls.OfType(Of Button).First(Function(b) b.Text = "2").BackColor = Drawing.Color.FromArgb(c2)
+                                                                                                       CType(f, Form6).SaveButton.PerformClick()
+                                                                                                   End Sub)
+                Dim Colours As Integer() = Nothing
+                Answer(Pick(Report), Paint(&HFF0000FF, &HFFFFFF00), Pick(Scheme, "Save"), Paint(&HFFFFA500, &HFF800080), Later(Pick(Scheme & ".color", "Save")), Ok(), Colors(),
+                       Pick(Report), Later(Sub(f) CType(f, Form6).LoadButton.PerformClick()), Pick(Scheme & ".color"),
+                       Sub(f)
+                           Colours = f.Controls.OfType(Of Button).Where(Function(b) b.Text = "1" Or b.Text = "2").Select(Function(b) b.BackColor.ToArgb).ToArray
+                           Colors()(f)
+                       End Sub)
+                Main.GraphToolStripMenuItem.PerformClick()
+                Main.GraphToolStripMenuItem.PerformClick()
+                Assert.Equal({&HFFFFA500, &HFF800080}, Colours)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub QFileWithAShortRowGivesAMessage()
         Run(Sub(Main)

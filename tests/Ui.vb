@@ -95,12 +95,12 @@ Public Module Ui
                End Sub
     End Function
 
-    'A file chooser: types the full path and presses Open (Nothing presses Cancel)
-    Public Function Pick(ByVal fileName As String) As Action(Of Form)
+    'A file chooser: types the full path and presses Open, or the button given (Nothing presses Cancel)
+    Public Function Pick(ByVal fileName As String, Optional ByVal button As String = "Open") As Action(Of Form)
         Return Sub(f)
                    If fileName Is Nothing Then Click(f, "Cancel") : Exit Sub
                    AllControls(f).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
-                   Click(f, "Open")
+                   Click(f, button)
                End Sub
     End Function
 
