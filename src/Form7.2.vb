@@ -234,7 +234,7 @@ Partial Public Class Form7
                 Else 'For model 3 specific inputs
                     Call ValidReal("prob. of known pop-flag", PopFlg, 0, 1, MigPopFlag.Text, ErrMsg, 2)
                     If (ErrMsg.Length > 0) Then GoTo LastLine
-                    Call ValidInteger("total number populations simulated", NCntPop, 1, NumSimPop.Text, ErrMsg, 2)
+                    Call ValidInteger("total number populations simulated", NCntPop, NPop, NumSimPop.Text, ErrMsg, 2)
                     If (ErrMsg.Length > 0) Then GoTo LastLine
                     If DataGridView3.ColumnCount < 1 Then
                         ErrMsg = "No input for the Ne, sample size and migration rates in page 2"
@@ -403,6 +403,7 @@ Partial Public Class Form7
                     ErrMsg = "Error writing inputs to file: " & ProjectParFile & "!"
                 End Try
                 OutPutHandle.Close()
+                If (ErrMsg.Length > 0) Then GoTo LastLine
                 MessageBox.Show("Inputs saved to file " & ProjectParFile, "Checking & saving inputs", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 If Form1.OpenProject(ProjectParFile) Then SavedParFile = ProjectParFile

@@ -60,6 +60,19 @@ Public Class SimulationTests
     End Sub
 
     <Fact>
+    Public Sub MigrationRefusesFewerSimulatedThanSampledPopulations()
+        Run(Sub(Main)
+                Dim F = Fill(Main, 2)
+                F.NPopTextBox.Text = "3" : F.NumSimPop.Text = "2" : F.TabControl1.SelectedTab = F.TabPage4
+                Answer(Pick(MakeFile("mig.txt", "Ne Size M1 M2", "100 10 0.9 0.1", "100 20 0.1 0.9")), Ok())
+                F.LoadNe.PerformClick()
+                F.TabControl1.SelectedTab = F.TabPage5
+                F.CheckButton.PerformClick()
+                Assert.Equal("The total number populations simulated must be >= 3 in page 2", Messages(0))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub KeyedInRowsAreSaved()
         Run(Sub(Main)
                 Dim F = Fill(Main, 0)
