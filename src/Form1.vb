@@ -242,14 +242,14 @@ Partial Public Class Form1
                                 NRows(0) = "IndivID"
                             ElseIf IndivLoc AndAlso NumLine = NumMX Then
                                 NRows(0) = "IndivLoc(X)"
-                                For J6 = 0 To MyArray.Length - 1 Step 2
-                                    NRows(CInt(J6 / 2 + 1)) = MyArray(J6)
+                                For J6 = (Sdd(0) - 1) * 2 To (Sdd(1) - 1) * 2 Step 2
+                                    NRows(CInt(J6 / 2 - Sdd(0) + 2)) = MyArray(J6)
                                 Next J6
                                 Form3.workTable.LoadDataRow(NRows, True)
                                 NumLine = NumLine + 1
                                 NRows(0) = "IndivLoc(Y)"
-                                For J6 = 1 To MyArray.Length - 1 Step 2
-                                    NRows(J6 \ 2 + 1) = MyArray(J6)
+                                For J6 = (Sdd(0) - 1) * 2 + 1 To (Sdd(1) - 1) * 2 + 1 Step 2
+                                    NRows(J6 \ 2 - Sdd(0) + 2) = MyArray(J6)
                                 Next J6
                             ElseIf NumLine = 2 Then
                                 NRows(0) = "PopData"

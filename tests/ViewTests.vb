@@ -33,7 +33,7 @@ Public Class ViewTests
     End Sub
 
     <Fact>
-    Public Sub GenotypeDataAsksALocusRangeWhenLociExceedAPage()
+    Public Sub GenotypeDataAsksARangeWhenLociOrIndividualsExceedAPage()
         Run(Sub(Main)
                 Dim Par = MakeProject(1)
                 File.WriteAllText(Par, File.ReadAllText(Par).Replace("3                               !Integer, Number of loci", "120  !Integer, Number of loci"))
@@ -48,6 +48,18 @@ Public Class ViewTests
                 Assert.Equal(42, t.Columns.Count)
                 Assert.Equal("L101_A1", t.Columns(2).ColumnName)
                 Assert.Equal("2,2", t.Rows(0)(40) & "," & t.Rows(0)(41))
+                'transposed data of 600 located individuals, of which 101 to 110 are shown
+                Par = MakeProject(2)
+                File.WriteAllText(Par, File.ReadAllText(Par).Replace("4                               !Integer, Number of individuals", "600 !Integer, Number of individuals").Replace("0                               !Boolean, 0/1= Individual", "1 !Boolean, 0/1= Individual"))
+                Dim Ids = Enumerable.Range(1, 600)
+                File.WriteAllLines(Path.Combine(Root, "proj\proj.dat"), {String.Join(" ", Ids.Select(Function(i) "i" & i)), String.Join(" ", Ids.Select(Function(i) "1")),
+                                   String.Join(" ", Ids.Select(Function(i) i & " " & -i)), New String("1"c, 600), New String("2"c, 600), New String("0"c, 600)})
+                OpenThroughMenu(Main, Par)
+                Answer(Type("101"), Type("110"))
+                Main.GenotypeDataToolStripMenuItem.PerformClick()
+                t = Forms.Form3.workTable
+                Assert.Equal("IndivLoc(X),101,102,103,104,105,106,107,108,109,110", Cells(t, 2))
+                Assert.Equal("IndivLoc(Y),-101,-102,-103,-104,-105,-106,-107,-108,-109,-110", Cells(t, 3))
             End Sub)
     End Sub
 
