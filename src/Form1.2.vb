@@ -75,46 +75,52 @@ Partial Public Class Form1
         Dim FileStr As New FileStream(QFile, FileMode.Open, FileAccess.Read)
         Dim sr As New StreamReader(FileStr)
         Dim aLine As String = "" : Dim ipop As Integer = -1
-        While sr.Peek > -1
-            If priorcolumns = 4 Then
-                aLine = Trim(sr.ReadLine)
-                ' Lines are skipped until the header containing "Label", and the next NumberIndiv
-                ' lines are individuals. If no such header exists, the loop reaches end of file
-                ' and no rows are loaded.
-                If Not aLine.Contains("Label") Then : Continue While : End If
-                For i As Integer = 1 To NumberIndiv '读入个体
-                    aLine = sr.ReadLine
-                    ' Values start two characters past the first colon and each one takes exactly
-                    ' 6 characters, so for "... : 0.123 0.877" the first read is "0.123 ". A row
-                    ' shorter than p + 6 * NumbPops throws here.
-                    Dim p As Integer = aLine.IndexOf(":") + 2
-                    workRow(0) = i.ToString  '第0列为个体编号
-                    For r As Integer = 1 To NumbPops
-                        workRow(r) = aLine.Substring(p, 6)
-                        p += 6
+        Try
+            While sr.Peek > -1
+                If priorcolumns = 4 Then
+                    aLine = Trim(sr.ReadLine)
+                    ' Lines are skipped until the header containing "Label", and the next NumberIndiv
+                    ' lines are individuals. If no such header exists, the loop reaches end of file
+                    ' and no rows are loaded.
+                    If Not aLine.Contains("Label") Then : Continue While : End If
+                    For i As Integer = 1 To CustRowNumb(1) '读入个体
+                        aLine = sr.ReadLine
+                        If i < CustRowNumb(0) Then : Continue For : End If
+                        ' Values start two characters past the first colon and each one takes exactly
+                        ' 6 characters, so for "... : 0.123 0.877" the first read is "0.123 ". A row
+                        ' shorter than p + 6 * NumbPops throws here.
+                        Dim p As Integer = aLine.IndexOf(":") + 2
+                        workRow(0) = i.ToString  '第0列为个体编号
+                        For r As Integer = 1 To NumbPops
+                            workRow(r) = aLine.Substring(p, 6)
+                            p += 6
+                        Next
+                        Form3.workTable.LoadDataRow(workRow, True)
                     Next
-                    Form3.workTable.LoadDataRow(workRow, True)
-                Next
-            Else
-                For i As Integer = 1 To NumberIndiv '读入个体
-                    aLine = sr.ReadLine.Trim
-                    workRow(0) = i.ToString  '第0列为个体编号
-                    ' Runs of spaces are collapsed so that Split yields one token per value, with
-                    ' token r-1 holding pop r.
-                    While aLine.Contains("  ") : aLine = aLine.Replace("  ", " ") : End While
-                    Dim b() As String = aLine.Split(" "c)
-                    For r As Integer = 1 To NumbPops
-                        workRow(r) = b(r - 1)
+                Else
+                    For i As Integer = 1 To CustRowNumb(1) '读入个体
+                        aLine = sr.ReadLine.Trim
+                        If i < CustRowNumb(0) Then : Continue For : End If
+                        workRow(0) = i.ToString  '第0列为个体编号
+                        ' Runs of spaces are collapsed so that Split yields one token per value, with
+                        ' token r-1 holding pop r.
+                        While aLine.Contains("  ") : aLine = aLine.Replace("  ", " ") : End While
+                        Dim b() As String = aLine.Split(" "c)
+                        For r As Integer = 1 To NumbPops
+                            workRow(r) = b(r - 1)
+                        Next
+                        Form3.workTable.LoadDataRow(workRow, True)
                     Next
-                    Form3.workTable.LoadDataRow(workRow, True)
-                Next
-            End If
-            ' Every path leaves here after one block, so the While only guards an empty file and
-            ' the search for the header.
-            Exit While
-        End While
-        Form3.workTable.EndLoadData()
-        sr.Close()
+                End If
+                ' Every path leaves here after one block, so the While only guards an empty file and
+                ' the search for the header.
+                Exit While
+            End While
+        Catch ex As Exception : Cursor.Current = Cursors.Default : MsgBox(ex.Message) : Exit Sub
+        Finally
+            Form3.workTable.EndLoadData()
+            sr.Close()
+        End Try
         Cursor.Current = Cursors.Default
 
         'Form table
@@ -228,72 +234,76 @@ Again:  Reponse = InputBox(Prompt, Title, "1-" + Min(10, NumberIndiv).ToString)
         Dim FileStr As New FileStream(FileName, FileMode.Open, FileAccess.Read)
         Dim sr As New StreamReader(FileStr)
         Dim aLine As String = "" : Dim ipop As Integer = 0 : Dim NumSet As Integer = 0
-        While sr.Peek > -1
-            If NumSet = 0 Then
-                NumSet = 1
-                ' The first NumberIndiv + 1 lines of the file are skipped once before searching
-                ' for the "Index" header.
-                For j = 0 To NumberIndiv
-                    sr.ReadLine()
-                Next
-            End If
-            aLine = Trim(sr.ReadLine)
-            If aLine.Length < 5 Then : Continue While : End If
-            ' Only a line starting with "Index" opens the block that is read. Its "(*1000)" or
-            ' "(*1)" tag gives the units of the rows that follow.
-            If aLine.Substring(0, 5) <> "Index" Then : Continue While : End If
-            Dim iUnits As Integer = 0 '1 or 1000
-            If aLine.Contains("(*1000)") Then
-                iUnits = 2
-            ElseIf aLine.Contains("(*1)") Then
-                iUnits = 1
-            End If
-            Dim iSum As Double
-            ' iSum serves two purposes. With "(*1)" or no tag it is the early-stop threshold used
-            ' below. With "(*1000)" it is above 1, and that later triggers scaling the totals by
-            ' 0.001.
-            If iUnits = 2 Then : iSum = 999.999 : Else : iSum = 0.999999 : End If
-            Dim l1 As Integer = 0
-            For i = 1 To NumberIndiv
-                aLine = Trim(sr.ReadLine)
-                If Not IsSelected(i - 1) Then : Continue For : End If
-                aLine = Trim(aLine.Substring(aLine.IndexOf(":") + 1))
-                While aLine.Contains("  ") : aLine = aLine.Replace("  ", " ") : End While
-                If iUnits = 2 Then
-                    Dim numbArray() = aLine.Split(" ")
-                    For k = 0 To NumbPops - 1
-                        Form5.data(0, k) += CDbl(numbArray(k))
-                    Next
-                Else
-                    ' The field width is taken once, from the first selected row, and every value
-                    ' is assumed to have that width with one space between. For "0.250 0.750", l1
-                    ' = 5 and the values sit at offsets 0 and 6.
-                    If l1 = 0 Then : l1 = aLine.IndexOf(" ") : End If
-                    Dim q1 As Integer = 0, qq1 As Double = 0
-                    For k = 0 To NumbPops - 1
-                        Dim StrFrecs = aLine.Substring(q1, l1)
-                        Form5.data(0, k) += CDbl(StrFrecs) : qq1 += CDbl(StrFrecs)
-                        ' Once a row's running sum reaches 0.999999, its later columns are not
-                        ' read and add nothing to the totals.
-                        If qq1 >= iSum Then : Exit For : End If
-                        q1 += l1 + 1
+        Try
+            While sr.Peek > -1
+                If NumSet = 0 Then
+                    NumSet = 1
+                    ' The first NumberIndiv + 1 lines of the file are skipped once before searching
+                    ' for the "Index" header.
+                    For j = 0 To NumberIndiv
+                        sr.ReadLine()
                     Next
                 End If
-                ' ipop counts selected rows only, so reading stops right after the last selected
-                ' individual.
-                ipop += 1 : If ipop = NumbSelected Then : Exit For : End If
-            Next
-            ' This runs only for "(*1000)" files and turns thousandths into proportions. For
-            ' example, totals of 2500 become 2.5. The totals are sums over the selected rows and
-            ' are not divided by NumbSelected.
-            If iSum > 1 Then
-                For k = 0 To NumbPops - 1
-                    Form5.data(0, k) *= 0.001
+                aLine = Trim(sr.ReadLine)
+                If aLine.Length < 5 Then : Continue While : End If
+                ' Only a line starting with "Index" opens the block that is read. Its "(*1000)" or
+                ' "(*1)" tag gives the units of the rows that follow.
+                If aLine.Substring(0, 5) <> "Index" Then : Continue While : End If
+                Dim iUnits As Integer = 0 '1 or 1000
+                If aLine.Contains("(*1000)") Then
+                    iUnits = 2
+                ElseIf aLine.Contains("(*1)") Then
+                    iUnits = 1
+                End If
+                Dim iSum As Double
+                ' iSum serves two purposes. With "(*1)" or no tag it is the early-stop threshold used
+                ' below. With "(*1000)" it is above 1, and that later triggers scaling the totals by
+                ' 0.001.
+                If iUnits = 2 Then : iSum = 999.999 : Else : iSum = 0.999999 : End If
+                Dim l1 As Integer = 0
+                For i = 1 To NumberIndiv
+                    aLine = Trim(sr.ReadLine)
+                    If Not IsSelected(i - 1) Then : Continue For : End If
+                    aLine = Trim(aLine.Substring(aLine.IndexOf(":") + 1))
+                    While aLine.Contains("  ") : aLine = aLine.Replace("  ", " ") : End While
+                    If iUnits = 2 Then
+                        Dim numbArray() = aLine.Split(" ")
+                        For k = 0 To NumbPops - 1
+                            Form5.data(0, k) += CDbl(numbArray(k))
+                        Next
+                    Else
+                        ' The field width is taken once, from the first selected row, and every value
+                        ' is assumed to have that width with one space between. For "0.250 0.750", l1
+                        ' = 5 and the values sit at offsets 0 and 6.
+                        If l1 = 0 Then : l1 = (aLine & " ").IndexOf(" ") : End If
+                        Dim q1 As Integer = 0, qq1 As Double = 0
+                        For k = 0 To NumbPops - 1
+                            Dim StrFrecs = aLine.Substring(q1, l1)
+                            Form5.data(0, k) += CDbl(StrFrecs) : qq1 += CDbl(StrFrecs)
+                            ' Once a row's running sum reaches 0.999999, its later columns are not
+                            ' read and add nothing to the totals.
+                            If qq1 >= iSum Then : Exit For : End If
+                            q1 += l1 + 1
+                        Next
+                    End If
+                    ' ipop counts selected rows only, so reading stops right after the last selected
+                    ' individual.
+                    ipop += 1 : If ipop = NumbSelected Then : Exit For : End If
                 Next
-            End If
-            Exit While
-        End While
-        sr.Close()
+                ' This runs only for "(*1000)" files and turns thousandths into proportions. For
+                ' example, totals of 2500 become 2.5. The totals are sums over the selected rows and
+                ' are not divided by NumbSelected.
+                If iSum > 1 Then
+                    For k = 0 To NumbPops - 1
+                        Form5.data(0, k) *= 0.001
+                    Next
+                End If
+                Exit While
+            End While
+        Catch ex As Exception : Cursor.Current = Cursors.Default : MsgBox(ex.Message) : Exit Sub
+        Finally
+            sr.Close()
+        End Try
         Cursor.Current = Cursors.Default
         Form5.SubSamplePieChart(NumbPops)
         Form5.Show()
@@ -395,7 +405,7 @@ Again:  Reponse = InputBox(Prompt, Title, "1-" + Min(10, NumberIndiv).ToString)
             End While
             Form3.workTable.EndLoadData() : sr1.Close()
         Catch ex As Exception
-            Cursor.Current = Cursors.Default : MsgBox(ex.Message) : Exit Sub
+            Cursor.Current = Cursors.Default : sr1.Close() : MsgBox(ex.Message) : Exit Sub
         End Try
         'Form table
         With Form3.DataGridView1

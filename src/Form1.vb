@@ -194,7 +194,7 @@ Partial Public Class Form1
                                     LL2 = LL2 + 1 'new allele order
                                     If LL2 >= LL3 Then
                                         LL1 = LL1 + 1
-                                        NRows(LL1) = InLine.Substring(SPP(4) + 1, J3 - SPP(4))
+                                        NRows(LL1) = InLine.Substring(SPP(4) + 1, J3 - SPP(4) - 1)
                                         If LL2 = LL4 Then Exit For
                                     End If
                                     SPP(4) = J3
@@ -280,6 +280,7 @@ Partial Public Class Form1
             strmReader.Close() : Cursor.Current = Cursors.Default : Application.DoEvents()
         Catch ex As Exception
             MsgBox(ex.Message)
+            strmReader.Close()
             Form3.workTable.Clear()
             Cursor.Current = Cursors.Default
             Exit Sub
@@ -471,6 +472,7 @@ Partial Public Class Form1
                     Try : Form3.DataGridView1.DataSource = Form3.workTable
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        strmReader.Close()
                         Exit Sub
                     End Try
 
@@ -562,6 +564,7 @@ Partial Public Class Form1
             strmReader.Close() : Cursor.Current = Cursors.Default
         Catch ex As Exception
             MsgBox(ex.Message)
+            strmReader.Close()
             Cursor.Current = Cursors.Default
             Exit Sub
         End Try
