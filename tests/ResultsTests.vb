@@ -102,6 +102,7 @@ Public Class ResultsTests
                                                                                                        CType(f, Form6).SaveButton.PerformClick()
                                                                                                    End Sub)
                 Dim Colours As Integer() = Nothing
+                'the first chart saves blue and yellow as scheme, then orange and purple over scheme.color; the second loads scheme.color
                 Answer(Pick(Report), Paint(&HFF0000FF, &HFFFFFF00), Pick(Scheme, "Save"), Paint(&HFFFFA500, &HFF800080), Later(Pick(Scheme & ".color", "Save")), Ok(), Colors(),
                        Pick(Report), Later(Sub(f) CType(f, Form6).LoadButton.PerformClick()), Pick(Scheme & ".color"),
                        Sub(f)
