@@ -104,11 +104,11 @@ Public Class ResultsTests
                 Dim Colours As Integer() = Nothing
                 'the first chart saves blue and yellow as scheme, then orange and purple over scheme.color; the second loads scheme.color
                 Answer(Pick(Report), Paint(&HFF0000FF, &HFFFFFF00), Pick(Scheme, "Save"), Paint(&HFFFFA500, &HFF800080), Later(Pick(Scheme & ".color", "Save")), Ok(), Colors(),
-                       Pick(Report), Later(Sub(f) CType(f, Form6).LoadButton.PerformClick()), Pick(Scheme & ".color"),
-                       Sub(f)
-                           Colours = f.Controls.OfType(Of Button).Where(Function(b) b.Text = "1" Or b.Text = "2").Select(Function(b) b.BackColor.ToArgb).ToArray
-                           Colors()(f)
-                       End Sub)
+                       Pick(Report), Later(Sub(f)
+                                               CType(f, Form6).LoadButton.PerformClick() 'Load pumps messages while it sets the buttons, so they are read after it
+                                               Colours = f.Controls.OfType(Of Button).Where(Function(b) b.Text = "1" Or b.Text = "2").Select(Function(b) b.BackColor.ToArgb).ToArray
+                                               Colors()(f)
+                                           End Sub), Pick(Scheme & ".color"))
                 Main.GraphToolStripMenuItem.PerformClick()
                 Main.GraphToolStripMenuItem.PerformClick()
                 Assert.Equal({&HFFFFA500, &HFF800080}, Colours)

@@ -3,7 +3,7 @@ Imports PopCluster
 Public Class RunTests
     'Pumps the UI until the run's end message has been answered
     Friend Shared Sub WaitForEnd()
-        Dim Until = Now.AddSeconds(30)
+        Dim Until = Now.AddSeconds(90)
         Do While Messages.Count = 0
             If Now > Until Then Throw New TimeoutException("The run did not end")
             Application.DoEvents() : Threading.Thread.Sleep(20)

@@ -11,8 +11,11 @@ Public Module Ui
     Private WithEvents Ticker As System.Windows.Forms.Timer
     Private ReadOnly Answers As New Queue(Of Action(Of Form))
     Private Answered As Form
+    Private Top As Form, Since As Date 'the topmost dialog and since when it is on top
+    Private ReadOnly Stray As New List(Of String) 'dialogs closed because they stayed without an answer
     Public ReadOnly Messages As New List(Of String) 'texts of the message boxes shown
     Public Root As String 'a fresh folder for each test's files
+    Private Held As ManualResetEventSlim, HeldBy As String 'the last test that the UI thread did not finish, and its name
 
     'The program's default form instances on the UI thread
     Friend ReadOnly Property Forms As PopCluster.My.MyProject.MyForms
@@ -32,10 +35,11 @@ Public Module Ui
             UiThread.IsBackground = True
             UiThread.Start()
         End If
+        If Held IsNot Nothing AndAlso Not Held.IsSet Then Throw New TimeoutException("The UI thread is still held by the test " & HeldBy)
         Dim Failure As Exception = Nothing, Done As New ManualResetEventSlim()
         Work.Add(Sub()
                      Try
-                         Answers.Clear() : Messages.Clear()
+                         Answers.Clear() : Messages.Clear() : Stray.Clear()
                          Root = Path.Combine(Path.GetTempPath(), "popcluster-test-" & Guid.NewGuid.ToString("N"))
                          Directory.CreateDirectory(Root)
                          For Each f In Application.OpenForms.Cast(Of Form).ToList()
@@ -49,10 +53,14 @@ Public Module Ui
                      Catch ex As Exception
                          Failure = ex
                      Finally
+                         If Stray.Count > 0 Then Failure = New Exception("Dialogs closed without an answer: " & String.Join("; ", Stray), Failure)
                          Done.Set()
                      End Try
                  End Sub)
-        If Not Done.Wait(120000) Then Throw New TimeoutException("The UI thread did not finish the test")
+        If Not Done.Wait(120000) Then
+            Held = Done : HeldBy = New StackFrame(1).GetMethod().Name
+            Throw New TimeoutException("The UI thread did not finish the test")
+        End If
         If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
     End Sub
 
@@ -61,12 +69,20 @@ Public Module Ui
         For Each a In actions : Answers.Enqueue(a) : Next
     End Sub
 
+    'Answers the topmost dialog; one left on top for 20 s is closed and named in the test's failure, so that the next tests still run
     Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
-        If Answers.Count = 0 Then Exit Sub
         Dim Dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        If Dialog Is Nothing OrElse Dialog Is Answered Then Exit Sub
-        Answered = Dialog
-        Answers.Dequeue()(Dialog)
+        If Dialog IsNot Top Then Top = Dialog : Since = Now
+        If Dialog Is Nothing Then Exit Sub
+        If Dialog IsNot Answered AndAlso Answers.Count > 0 Then
+            Answered = Dialog
+            Answers.Dequeue()(Dialog)
+        ElseIf Now > Since.AddSeconds(20) Then
+            Dim Text = Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Stray.Add(Dialog.Text & If(Text Is Nothing, "", ": " & CStr(Text.GetValue(Dialog))))
+            Top = Nothing
+            Dialog.Close()
+        End If
     End Sub
 
     Private Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
