@@ -1,4 +1,3 @@
-Imports PopCluster.Form1
 Imports System.Math
 Imports ChartDirector
 Imports System.IO
@@ -6,7 +5,7 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    '(11) View results
+    'View results
     Private Sub AdmixtureTable(ByVal ExtName As String)
         'Show admixture table
         '  ExtName = ".Q", or "_f,_p,_q", or ".Kinship", or ".Indivffst",

@@ -1,4 +1,4 @@
-'Small projects made by hand for the tests, laid out as ../shared/JOBS.md says
+'Small projects made by hand for the tests, in the project and genotype data layouts
 Public Module Fixture
     Public ReadOnly GenotypeData()() As String = {
         New String() {"ind1 1 1 2 2 2 1 3", "ind2 1 1 1 2 1 3 3", "ind3 2 2 2 1 1 1 1", "ind4 2 1 2 2 2 3 3"},

@@ -1,6 +1,6 @@
 Imports PopCluster
 
-'View results jobs, on result files made by hand as ../shared/JOBS.md lays them out
+'View results jobs, on result files made by hand in the layouts the engine writes
 Public Class ResultsTests
     Private Shared Function Cells(ByVal t As DataTable, ByVal row As Integer) As String
         Return String.Join(",", t.Rows(row).ItemArray.Select(Function(x) x.ToString.Trim))

@@ -1,6 +1,6 @@
 'STAND-IN for the clustering engine. The real engine is another program and is not rebuilt here.
-'Run > Start running launches this with the project's .par path. It writes every result file of the
-'design's engine table (JOBS.md), in the layouts the front end reads, with values taken plainly from
+'Run > Start running launches this with the project's .par path. It writes every result file that the
+'front end reads, in its layouts, with values taken plainly from
 'the data: clusters are PopData groups (else individual order) modulo K, frequencies are allele
 'counts, every F value is the share of homozygous genotypes concerned. It estimates nothing.
 Module Engine
