@@ -58,14 +58,14 @@ Partial Public Class Form1
                         "Showing admixture of many individuals & populations", "N")
             If Reponse Is "" Then : Exit Sub : End If
             If Reponse = "N" Or Reponse = "n" Then
-                myInputBoxInt(Reponse, "Enter the 1st individual between 1 and " + NumberIndiv.ToString, "Input the 1st individual to show in a table", "1", "1", NumberIndiv.ToString)
+                myInputBoxInt(Reponse, "Enter the 1st individual between 1 and " + NumberIndiv.ToString, "Input the 1st individual to show in a table", "1", 1, NumberIndiv)
                 If Reponse Is "" Then : Exit Sub : End If
                 CustRowNumb(0) = CInt(Reponse)
                 CustRowNumb(1) = Min(CustRowNumb(0) + 99, NumberIndiv)
             End If
         End If
 
-        Dim NColumns, priorcolumns As Integer
+        Dim priorcolumns As Integer
         ' Only files whose name part contains "_f" use the fixed-width layout after a colon. All
         ' others are whitespace-separated values.
         If ExtName.Contains("_f") Then : priorcolumns = 4 : Else : priorcolumns = 0 : End If
@@ -73,7 +73,7 @@ Partial Public Class Form1
 
         Dim FileStr As New FileStream(QFile, FileMode.Open, FileAccess.Read)
         Dim sr As New StreamReader(FileStr)
-        Dim aLine As String = "" : Dim ipop As Integer = -1
+        Dim aLine As String = ""
         Try
             While sr.Peek > -1
                 If priorcolumns = 4 Then
@@ -339,9 +339,8 @@ Again:  Reponse = InputBox(Prompt, Title, "1-" + Min(10, NumberIndiv).ToString)
     End Sub
 
     Private Sub TableToolStripMenuItem18_Click(sender As Object, e As EventArgs) Handles TableToolStripMenuItem18.Click
-        Dim abc = "" : ResultFileName(abc, ".Kinship") : If abc.Length < 1 Then : Exit Sub : End If
-        Dim atitle = "kinship matrix", btitle = "Pairwise Kinship"
-        showTable(abc, atitle, btitle)
+        Dim FileName = "" : ResultFileName(FileName, ".Kinship") : If FileName.Length < 1 Then : Exit Sub : End If
+        showTable(FileName, "kinship matrix", "Pairwise Kinship")
     End Sub
 
     Private Sub HeatmapToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles HeatmapToolStripMenuItem3.Click

@@ -21,7 +21,7 @@ Partial Public Class Form1
         ' With over 100000 individuals, at most 20 loci are offered per view to keep the table
         ' small.
         If NumberIndiv > 100000 Then ChosenLociPerPage = 19
-        Dim ErrMsg As String = "", MyTitle As String, MyMsg As String
+        Dim MyTitle As String, MyMsg As String
         ' The user is asked for a range only when the loci exceed one page. The end locus is
         ' capped at start + ChosenLociPerPage; for example, start 1 with 99 allows loci 1 to 100.
         If NumberLoci > ChosenLociPerPage + 1 Then
@@ -243,7 +243,7 @@ Partial Public Class Form1
                             ElseIf IndivLoc AndAlso NumLine = NumMX Then
                                 NRows(0) = "IndivLoc(X)"
                                 For J6 = (Sdd(0) - 1) * 2 To (Sdd(1) - 1) * 2 Step 2
-                                    NRows(CInt(J6 / 2 - Sdd(0) + 2)) = MyArray(J6)
+                                    NRows(J6 \ 2 - Sdd(0) + 2) = MyArray(J6)
                                 Next J6
                                 Form3.workTable.LoadDataRow(NRows, True)
                                 NumLine = NumLine + 1
@@ -334,21 +334,19 @@ Partial Public Class Form1
         Try 'if the text input is found to be an integer and within its range
             ' Assigning the text to an Integer converts it. Non-numeric text throws and is
             ' reported in the Catch. ErrMsg is left unchanged when the value is in range.
-            value = myValue.ToString
+            value = myValue
             If value < Lfirst Or value > Llast Then
                 ErrMsg = "Input out of the range [" & Lfirst & ", " & Llast & "]!"
             End If
         Catch ex As Exception ' exception --- value = "" '--- no input or not a number
-            ErrMsg = "The input, '" & myValue.ToString & "', is not a positive integer!"
+            ErrMsg = "The input, '" & myValue & "', is not a positive integer!"
         End Try
 
     End Sub
 
     '- menu to read and show a file of project parameter settings
     Private Sub ProjectSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProjectSettingToolStripMenuItem.Click
-        Dim MyTitle As String = "Project Setting (Parameters)"
-        Dim MyFileName As String = ProjectParFile
-        ViewDataInTextBox(MyTitle, MyFileName)
+        ViewDataInTextBox("Project Setting (Parameters)", ProjectParFile)
     End Sub
 
     '- menu to find and show result data in a DGV file
@@ -492,7 +490,7 @@ Partial Public Class Form1
                         If mydefault = "N" Or mydefault = "n" Then
                             MyMsg = "Enter the 1st individual between 1 and " & NumberIndiv.ToString
                             MyTitle = "Input the 1st individual to show in a table"
-                            myInputBoxInt(mydefault, MyMsg, MyTitle, "1", CInt("1"), CInt(NumberIndiv.ToString))
+                            myInputBoxInt(mydefault, MyMsg, MyTitle, "1", 1, NumberIndiv)
                             If mydefault Is "" Then Exit Sub
                             Lrows(0) = mydefault
                             Lrows(1) = Min(Lrows(0) + 99, NumberIndiv)
@@ -571,11 +569,10 @@ Partial Public Class Form1
 
         Cursor.Current = Cursors.WaitCursor
 
-        Dim NCwidth As Integer = MyStr.Length
         '--- fine tuning
         With Form3.DataGridView1
             '--- setting the width of the first column(s)
-            .Columns(0).Width = NCwidth * 8
+            .Columns(0).Width = MyStr.Length * 8
 
             For I1 = 1 To .ColumnCount - 1
                 .Columns(I1).Width = 40

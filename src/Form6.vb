@@ -249,8 +249,7 @@ Public Class Form6
         Dim ImportingFile As StreamReader
         OpenFileDialog1.Title = "Open File Dialog"
         OpenFileDialog1.InitialDirectory = ProjectPath + "\"
-        Dim filterstring As String = "All files|*.color"
-        OpenFileDialog1.Filter = filterstring
+        OpenFileDialog1.Filter = "All files|*.color"
         OpenFileDialog1.FilterIndex = 1
         OpenFileDialog1.RestoreDirectory = True
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
