@@ -14,7 +14,7 @@ Partial Public Class Form1
         End If
 
         Dim numLC(1) As Integer '--- number of data columns
-        Dim LLL(1) As Integer : LLL(0) = 1 : LLL(1) = NumberLoci 'Start, end locus
+        Dim LocusRange(1) As Integer : LocusRange(0) = 1 : LocusRange(1) = NumberLoci 'Start, end locus
 
         'Set a loci range: ChosenLociPerPage loci/column
         Dim ChosenLociPerPage = If(CompactGtype < 2, 99, 999)
@@ -30,20 +30,20 @@ Partial Public Class Form1
             MyMsg = "Enter the start locus (1~" & NumberLoci.ToString & ")"
             myInputBoxInt(value, MyMsg, MyTitle, "1", 1, NumberLoci)
             If value = "" Then Exit Sub
-            LLL(0) = value
+            LocusRange(0) = value
             ' numLC(0) is used here only as the upper bound of the end locus; it is reassigned
             ' below.
-            numLC(0) = Math.Min(LLL(0) + ChosenLociPerPage, NumberLoci)
+            numLC(0) = Math.Min(LocusRange(0) + ChosenLociPerPage, NumberLoci)
             MyTitle = "Input locus range to show genotype data"
-            MyMsg = "Enter the end locus (" & LLL(0).ToString & "~" & numLC(0) & ")"
-            myInputBoxInt(value, MyMsg, MyTitle, numLC(0), LLL(0), numLC(0))
+            MyMsg = "Enter the end locus (" & LocusRange(0).ToString & "~" & numLC(0) & ")"
+            myInputBoxInt(value, MyMsg, MyTitle, numLC(0), LocusRange(0), numLC(0))
             If value = "" Then Exit Sub
-            LLL(1) = value
+            LocusRange(1) = value
         End If
 
-        ' NumMX counts the header fields between the ID and the genotypes.
-        Dim NumMX As Integer = PopDataExist + PopFlagExist
-        If IndivLoc = True Then NumMX = NumMX + 2
+        ' NumHeadFields counts the header fields between the ID and the genotypes.
+        Dim NumHeadFields As Integer = PopDataExist + PopFlagExist
+        If IndivLoc = True Then NumHeadFields = NumHeadFields + 2
 
         '--- clear common table cells and create an empty grid
         If Form3.DataGridView1.ColumnCount > 0 Then clearFormTable()
@@ -51,17 +51,17 @@ Partial Public Class Form1
         Form3.DataGridView1.Visible = False
         Form3.workTable = New DataTable("MyTable")
 
-        Dim Sdd(1) As Integer
+        Dim IndivRange(1) As Integer
         If CompactGtype < 2 Then
-            ' One ID column, NumMX header columns and two allele columns per locus. For example,
+            ' One ID column, NumHeadFields header columns and two allele columns per locus. For example,
             ' PopData and PopFlag with loci 1 to 10 give 23 columns.
-            numLC(1) = 1 + NumMX + (LLL(1) - LLL(0) + 1) * 2
+            numLC(1) = 1 + NumHeadFields + (LocusRange(1) - LocusRange(0) + 1) * 2
             numLC(0) = NumberIndiv
         Else
             ' In the transposed layout, individuals are columns and loci are rows.
-            numLC(0) = 1 + NumMX + (LLL(1) - LLL(0) + 1)
-            Sdd(0) = 1
-            Sdd(1) = NumberIndiv
+            numLC(0) = 1 + NumHeadFields + (LocusRange(1) - LocusRange(0) + 1)
+            IndivRange(0) = 1
+            IndivRange(1) = NumberIndiv
 
             ' At most 500 individuals are offered per view. For example, start 1 allows an end of
             ' up to 500, giving 501 columns with the row head.
@@ -71,15 +71,15 @@ Partial Public Class Form1
                 MyMsg = "Enter the start individual (1~" & NumberIndiv.ToString & ")"
                 myInputBoxInt(value, MyMsg, MyTitle, "1", 1, NumberIndiv)
                 If value = "" Then Exit Sub
-                Sdd(0) = value
-                Dim MyStr As String = Math.Min(Sdd(0) + 499, NumberIndiv).ToString
+                IndivRange(0) = value
+                Dim MyStr As String = Math.Min(IndivRange(0) + 499, NumberIndiv).ToString
                 MyTitle = "Input individual range To show genotype data"
-                MyMsg = "Enter the end individual (" & Sdd(0).ToString & "~" & MyStr & ")"
-                myInputBoxInt(value, MyMsg, MyTitle, MyStr, Sdd(0), MyStr)
+                MyMsg = "Enter the end individual (" & IndivRange(0).ToString & "~" & MyStr & ")"
+                myInputBoxInt(value, MyMsg, MyTitle, MyStr, IndivRange(0), MyStr)
                 If value = "" Then Exit Sub
-                Sdd(1) = value
+                IndivRange(1) = value
             End If
-            numLC(1) = Sdd(1) - Sdd(0) + 2
+            numLC(1) = IndivRange(1) - IndivRange(0) + 2
         End If
 
         Dim MyCName(numLC(1) - 1), MyDType(numLC(1) - 1) As String
@@ -94,15 +94,15 @@ Partial Public Class Form1
             End If
 
             MyCWidth(0) = 12 : MyCWidth(1) = 0
-            Dim I1 As Integer = NumMX
-            For J2 = LLL(0) To LLL(1)
+            Dim I1 As Integer = NumHeadFields
+            For J2 = LocusRange(0) To LocusRange(1)
                 I1 = I1 + 1 : MyCName(I1) = "L" & J2.ToString & "_A1"
                 I1 = I1 + 1 : MyCName(I1) = "L" & J2.ToString & "_A2"
             Next J2
         Else
             MyCName(0) = "RowHead"
-            For J2 = Sdd(0) To Sdd(1)
-                MyCName(J2 - Sdd(0) + 1) = "Indiv_" & J2
+            For J2 = IndivRange(0) To IndivRange(1)
+                MyCName(J2 - IndivRange(0) + 1) = "Indiv_" & J2
             Next J2
         End If
 
@@ -131,7 +131,7 @@ Partial Public Class Form1
         ' which speeds up bulk loading.
         Form3.workTable.BeginLoadData() 'begin loading orders
 
-        Dim NRows(numLC(1) - 1) As String : Dim NumLine As Integer = 0
+        Dim RowValues(numLC(1) - 1) As String : Dim NumLine As Integer = 0
         Try
             Dim InLine As String '--- read data, line by line and analyze them
             While strmReader.Peek > -1
@@ -154,37 +154,37 @@ Partial Public Class Form1
                             InLine = Replace(Trim(InLine), "  ", " ")
                         Loop
 
-                        ' SPP(0..NumMX) hold the separator after the ID and after each header
-                        ' field. SPP has five slots because NumMX is at most 4 (PopData, PopFlag,
+                        ' SPP(0..NumHeadFields) hold the separator after the ID and after each header
+                        ' field. SPP has five slots because NumHeadFields is at most 4 (PopData, PopFlag,
                         ' X, Y).
                         Dim SPP(4) As Integer : SPP(0) = InLine.IndexOf(" ")
                         ' A line with no space is taken as an ID only.
                         If SPP(0) <= 0 Then SPP(0) = InLine.Length
-                        NRows(0) = InLine.Substring(0, SPP(0))
-                        If NRows(0).Length > MyCWidth(0) Then MyCWidth(0) = NRows(0).Length
+                        RowValues(0) = InLine.Substring(0, SPP(0))
+                        If RowValues(0).Length > MyCWidth(0) Then MyCWidth(0) = RowValues(0).Length
                         Dim J3 As Integer
-                        For J3 = 1 To NumMX
+                        For J3 = 1 To NumHeadFields
                             SPP(J3) = InLine.IndexOf(" ", SPP(J3 - 1) + 1) 'next positions
                             If SPP(J3) <= 0 Then SPP(J3) = InLine.Length
-                            NRows(J3) = InLine.Substring(SPP(J3 - 1) + 1, SPP(J3) - SPP(J3 - 1) - 1)
-                            If NRows(J3).Length > MyCWidth(1) Then MyCWidth(1) = NRows(J3).Length
+                            RowValues(J3) = InLine.Substring(SPP(J3 - 1) + 1, SPP(J3) - SPP(J3 - 1) - 1)
+                            If RowValues(J3).Length > MyCWidth(1) Then MyCWidth(1) = RowValues(J3).Length
                         Next J3
 
                         ' These branches leave SPP(4) at the separator before the first allele,
-                        ' whatever NumMX is.
-                        If NumMX = 0 Then
+                        ' whatever NumHeadFields is.
+                        If NumHeadFields = 0 Then
                             SPP(4) = SPP(0)
                         Else
-                            For J4 = NumMX + 1 To 4
+                            For J4 = NumHeadFields + 1 To 4
                                 SPP(J4) = SPP(J4 - 1)
                             Next J4
                         End If
                         '--- divide loci data alleles into columns
-                        Dim LL3 As Integer = (LLL(0) - 1) * 2 + 1
+                        Dim LL3 As Integer = (LocusRange(0) - 1) * 2 + 1
                         ' LL3 and LL4 are the first and last allele positions of the chosen loci.
                         ' For example, loci 3 to 5 give LL3 = 5 and LL4 = 10.
-                        Dim LL4 As Integer = LLL(1) * 2
-                        Dim LL1 As Integer = NumMX, LL2 As Integer = 0 'loci order & allele order
+                        Dim LL4 As Integer = LocusRange(1) * 2
+                        Dim LL1 As Integer = NumHeadFields, LL2 As Integer = 0 'loci order & allele order
                         Dim LastPos As Integer = InLine.Length - 1 'last position of the line
                         If CompactGtype = 0 Then
                             For J3 = SPP(4) + 1 To LastPos
@@ -194,7 +194,7 @@ Partial Public Class Form1
                                     LL2 = LL2 + 1 'new allele order
                                     If LL2 >= LL3 Then
                                         LL1 = LL1 + 1
-                                        NRows(LL1) = InLine.Substring(SPP(4) + 1, J3 - SPP(4) - 1)
+                                        RowValues(LL1) = InLine.Substring(SPP(4) + 1, J3 - SPP(4) - 1)
                                         If LL2 = LL4 Then Exit For
                                     End If
                                     SPP(4) = J3
@@ -204,25 +204,25 @@ Partial Public Class Form1
                             ' The last allele of a line has no trailing space, so the loop above
                             ' cannot reach it. It is taken here when the range ends at the final
                             ' locus.
-                            If LLL(1) = NumberLoci Then
-                                NRows(LL1 + 1) = InLine.Substring(SPP(4) + 1, LastPos - SPP(4))
+                            If LocusRange(1) = NumberLoci Then
+                                RowValues(LL1 + 1) = InLine.Substring(SPP(4) + 1, LastPos - SPP(4))
                             End If
                         Else
                             ' In this format the ID line is followed by a line with one code
                             ' character per locus.
                             InLine = Trim(strmReader.ReadLine)
-                            For J7 = LLL(0) To LLL(1)
+                            For J7 = LocusRange(0) To LocusRange(1)
                                 Dim myLetter As String = InLine.Substring(J7 - 1, 1)
                                 ' A code of 0, 1 or 2 maps to allele pairs 2/2, 1/2 and 1/1. Any
                                 ' other character shows as missing (M/M).
                                 If myLetter = "0" Then
-                                    NRows(LL1 + 1) = "2" : NRows(LL1 + 2) = "2"
+                                    RowValues(LL1 + 1) = "2" : RowValues(LL1 + 2) = "2"
                                 ElseIf myLetter = "1" Then
-                                    NRows(LL1 + 1) = "1" : NRows(LL1 + 2) = "2"
+                                    RowValues(LL1 + 1) = "1" : RowValues(LL1 + 2) = "2"
                                 ElseIf myLetter = "2" Then
-                                    NRows(LL1 + 1) = "1" : NRows(LL1 + 2) = "1"
+                                    RowValues(LL1 + 1) = "1" : RowValues(LL1 + 2) = "1"
                                 Else
-                                    NRows(LL1 + 1) = "M" : NRows(LL1 + 2) = "M"
+                                    RowValues(LL1 + 1) = "M" : RowValues(LL1 + 2) = "M"
                                 End If
                                 LL1 = LL1 + 2
                             Next J7
@@ -230,47 +230,47 @@ Partial Public Class Form1
                     Else
                         '--- transposed data: header rows, then one row per locus
                         NumLine = NumLine + 1
-                        ' Header lines come before the locus lines. With IndivLoc, NumMX counts X
-                        ' and Y as two fields, but they share one line, so the header spans NumMX
-                        ' lines instead of 1 + NumMX.
-                        If NumLine <= If(IndivLoc, 0, 1) + NumMX Then
+                        ' Header lines come before the locus lines. With IndivLoc, NumHeadFields counts X
+                        ' and Y as two fields, but they share one line, so the header spans NumHeadFields
+                        ' lines instead of 1 + NumHeadFields.
+                        If NumLine <= If(IndivLoc, 0, 1) + NumHeadFields Then
                             Dim MyArray() As String = InLine.Split(" "c)
-                            For J5 = Sdd(0) - 1 To Sdd(1) - 1
-                                NRows(J5 - Sdd(0) + 2) = MyArray(J5)
+                            For J5 = IndivRange(0) - 1 To IndivRange(1) - 1
+                                RowValues(J5 - IndivRange(0) + 2) = MyArray(J5)
                             Next J5
                             If NumLine = 1 Then
-                                NRows(0) = "IndivID"
-                            ElseIf IndivLoc AndAlso NumLine = NumMX Then
-                                NRows(0) = "IndivLoc(X)"
-                                For J6 = (Sdd(0) - 1) * 2 To (Sdd(1) - 1) * 2 Step 2
-                                    NRows(J6 \ 2 - Sdd(0) + 2) = MyArray(J6)
+                                RowValues(0) = "IndivID"
+                            ElseIf IndivLoc AndAlso NumLine = NumHeadFields Then
+                                RowValues(0) = "IndivLoc(X)"
+                                For J6 = (IndivRange(0) - 1) * 2 To (IndivRange(1) - 1) * 2 Step 2
+                                    RowValues(J6 \ 2 - IndivRange(0) + 2) = MyArray(J6)
                                 Next J6
-                                Form3.workTable.LoadDataRow(NRows, True)
+                                Form3.workTable.LoadDataRow(RowValues, True)
                                 NumLine = NumLine + 1
-                                NRows(0) = "IndivLoc(Y)"
-                                For J6 = (Sdd(0) - 1) * 2 + 1 To (Sdd(1) - 1) * 2 + 1 Step 2
-                                    NRows(J6 \ 2 - Sdd(0) + 2) = MyArray(J6)
+                                RowValues(0) = "IndivLoc(Y)"
+                                For J6 = (IndivRange(0) - 1) * 2 + 1 To (IndivRange(1) - 1) * 2 + 1 Step 2
+                                    RowValues(J6 \ 2 - IndivRange(0) + 2) = MyArray(J6)
                                 Next J6
                             ElseIf NumLine = 2 Then
-                                NRows(0) = "PopData"
+                                RowValues(0) = "PopData"
                             ElseIf NumLine = 3 Then
-                                NRows(0) = "PopFlag"
+                                RowValues(0) = "PopFlag"
                             End If
                         Else
-                            If NumLine < 1 + NumMX + LLL(0) Then Continue While
-                            If NumLine <= 1 + NumMX + LLL(1) Then
-                                For J5 = Sdd(0) - 1 To Sdd(1) - 1
+                            If NumLine < 1 + NumHeadFields + LocusRange(0) Then Continue While
+                            If NumLine <= 1 + NumHeadFields + LocusRange(1) Then
+                                For J5 = IndivRange(0) - 1 To IndivRange(1) - 1
                                     ' Each character on a locus line is one individual's code, so
                                     ' zero-based position J5 is individual J5 + 1.
-                                    NRows(J5 - Sdd(0) + 2) = InLine.Substring(J5, 1)
+                                    RowValues(J5 - IndivRange(0) + 2) = InLine.Substring(J5, 1)
                                 Next J5
-                                NRows(0) = "Locus_" & (NumLine - NumMX - 1)
+                                RowValues(0) = "Locus_" & (NumLine - NumHeadFields - 1)
                             Else
                                 Exit While
                             End If
                         End If
                     End If
-                    Form3.workTable.LoadDataRow(NRows, True)
+                    Form3.workTable.LoadDataRow(RowValues, True)
                 End If
 
             End While
@@ -478,21 +478,21 @@ Partial Public Class Form1
 
                     '--- show a part of all if the table is large (the list of pops)
                     If NumPops > 5000 Then 'may need to adjust the limit
-                        Dim mydefault As Object = Nothing, MyTitle, MyMsg As String
+                        Dim Answer As Object = Nothing, MyTitle, MyMsg As String
                         MyMsg = NumberIndiv.ToString & " indivs (rows) and " & NumPops.ToString & " pops (cols)!" & vbNewLine _
                             & "The table is too big. It may fail to show!" & vbNewLine _
                             & "Continue anyway (Y/N)?" & vbNewLine _
                             & "If yes, it will continue showing data." & vbNewLine _
                             & "If no, it will show selected 100 individuals (rows)."
                         MyTitle = "Showing admixture of many individuals & populations"
-                        myInputBoxYesNo(mydefault, MyMsg, MyTitle, "N")
-                        If mydefault Is "" Then Exit Sub '--- Note that it does not compare with the input here.
-                        If mydefault = "N" Or mydefault = "n" Then
+                        myInputBoxYesNo(Answer, MyMsg, MyTitle, "N")
+                        If Answer Is "" Then Exit Sub '--- Note that it does not compare with the input here.
+                        If Answer = "N" Or Answer = "n" Then
                             MyMsg = "Enter the 1st individual between 1 and " & NumberIndiv.ToString
                             MyTitle = "Input the 1st individual to show in a table"
-                            myInputBoxInt(mydefault, MyMsg, MyTitle, "1", 1, NumberIndiv)
-                            If mydefault Is "" Then Exit Sub
-                            Lrows(0) = mydefault
+                            myInputBoxInt(Answer, MyMsg, MyTitle, "1", 1, NumberIndiv)
+                            If Answer Is "" Then Exit Sub
+                            Lrows(0) = Answer
                             Lrows(1) = Min(Lrows(0) + 99, NumberIndiv)
                         End If
                     End If
@@ -503,7 +503,7 @@ Partial Public Class Form1
 
                     '--- get a table of rows
                     sL(1) = -999
-                    Dim LeJJ As Integer = 6 'general length of each admix data
+                    Dim ValueWidth As Integer = 6 'general length of each admix data
                     For Lx = Lrows(0) To Lrows(1)
 
                         InLine = strmReader.ReadLine
@@ -533,8 +533,8 @@ Partial Public Class Form1
                             For Lx1 = 0 To NumPops - 1
                                 ' In the "(*1)" format, each value is exactly 6 characters wide,
                                 ' starting right after the colon.
-                                dLine(Lx1 + 1) = InLine.Substring(kX, LeJJ)
-                                kX = kX + LeJJ
+                                dLine(Lx1 + 1) = InLine.Substring(kX, ValueWidth)
+                                kX = kX + ValueWidth
                             Next Lx1
                             '---- get an individual row
                         Else  '--- separated by " " such as output with *1000 (QIndex) 
