@@ -175,8 +175,8 @@ Again:  Reponse = InputBox(Prompt, Title, "1-" + Min(10, NumberIndiv).ToString)
         ' Flags are reset on every attempt so that a rejected entry leaves no selections behind.
         For i = 0 To NumberIndiv - 1 : IsSelected(i) = False : Next
 
-        Dim RangeArray(), RangeVar(), AnIndivItem As String, Range(), nOptions, r1, r2 As Integer
-        RangeArray = Reponse.ToString.Split(",") : AnIndivItem = ""
+        Dim RangeArray(), RangeVar(), ErrMsg As String, Range(), nOptions, r1, r2 As Integer
+        RangeArray = Reponse.ToString.Split(",") : ErrMsg = ""
         ReDim Range(1) : ReDim RangeVar(1)
         For i = 0 To RangeArray.Length - 1
             ' "-5" or "5-" is treated as the single index 5, a lone "-" is ignored, and empty
@@ -196,11 +196,11 @@ Again:  Reponse = InputBox(Prompt, Title, "1-" + Min(10, NumberIndiv).ToString)
                 RangeVar(0) = RangeArray(i) : nOptions = 0
             End If
             For a = 0 To nOptions
-                ' Each index must lie in 1..NumberIndiv. A non-empty AnIndivItem carries the error
+                ' Each index must lie in 1..NumberIndiv. A non-empty ErrMsg carries the error
                 ' message.
-                intValid(RangeVar(a), 1, NumberIndiv, AnIndivItem, Range(a))
-                If AnIndivItem.Length > 0 Then
-                    MessageBox.Show(AnIndivItem + vbCrLf + "Please enter your option again.", "Invalid input", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                intValid(RangeVar(a), 1, NumberIndiv, ErrMsg, Range(a))
+                If ErrMsg.Length > 0 Then
+                    MessageBox.Show(ErrMsg + vbCrLf + "Please enter your option again.", "Invalid input", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     GoTo Again
                 End If
             Next
@@ -254,11 +254,11 @@ Again:  Reponse = InputBox(Prompt, Title, "1-" + Min(10, NumberIndiv).ToString)
                 ElseIf aLine.Contains("(*1)") Then
                     iUnits = 1
                 End If
-                Dim iSum As Double
-                ' iSum serves two purposes. With "(*1)" or no tag it is the early-stop threshold used
+                Dim FullSum As Double
+                ' FullSum serves two purposes. With "(*1)" or no tag it is the early-stop threshold used
                 ' below. With "(*1000)" it is above 1, and that later triggers scaling the totals by
                 ' 0.001.
-                If iUnits = 2 Then : iSum = 999.999 : Else : iSum = 0.999999 : End If
+                If iUnits = 2 Then : FullSum = 999.999 : Else : FullSum = 0.999999 : End If
                 Dim l1 As Integer = 0
                 For i = 1 To NumberIndiv
                     aLine = Trim(sr.ReadLine)
@@ -281,7 +281,7 @@ Again:  Reponse = InputBox(Prompt, Title, "1-" + Min(10, NumberIndiv).ToString)
                             Form5.data(0, k) += CDbl(StrFrecs) : qq1 += CDbl(StrFrecs)
                             ' Once a row's running sum reaches 0.999999, its later columns are not
                             ' read and add nothing to the totals.
-                            If qq1 >= iSum Then : Exit For : End If
+                            If qq1 >= FullSum Then : Exit For : End If
                             q1 += l1 + 1
                         Next
                     End If
@@ -292,7 +292,7 @@ Again:  Reponse = InputBox(Prompt, Title, "1-" + Min(10, NumberIndiv).ToString)
                 ' This runs only for "(*1000)" files and turns thousandths into proportions. For
                 ' example, totals of 2500 become 2.5. The totals are sums over the selected rows and
                 ' are not divided by NumbSelected.
-                If iSum > 1 Then
+                If FullSum > 1 Then
                     For k = 0 To NumbPops - 1
                         Form5.data(0, k) *= 0.001
                     Next
@@ -313,13 +313,13 @@ Again:  Reponse = InputBox(Prompt, Title, "1-" + Min(10, NumberIndiv).ToString)
 
     Private Sub ViewResultsToolStripMenuItem_MouseEnter(sender As Object, e As EventArgs) Handles ViewResultsToolStripMenuItem.MouseEnter
         If ViewResultsToolStripMenuItem.Enabled Then
-            Dim idir() As String
-            idir = Directory.GetFiles(ProjectPath, ProjectName + ".K") : ToolStripMenuItem5.Enabled = (idir.Length > 0)
-            idir = Directory.GetFiles(ProjectPath, "*_f") : STRUCTUREToolStripMenuItem.Enabled = (idir.Length > 0)
-            idir = Directory.GetFiles(ProjectPath, "*.Q") : ADMIXTUREToolStripMenuItem.Enabled = (idir.Length > 0)
+            Dim Files() As String
+            Files = Directory.GetFiles(ProjectPath, ProjectName + ".K") : ToolStripMenuItem5.Enabled = (Files.Length > 0)
+            Files = Directory.GetFiles(ProjectPath, "*_f") : STRUCTUREToolStripMenuItem.Enabled = (Files.Length > 0)
+            Files = Directory.GetFiles(ProjectPath, "*.Q") : ADMIXTUREToolStripMenuItem.Enabled = (Files.Length > 0)
             ' ADMIXTURE and sNMF both read *.Q files, so both are enabled by the same check.
-            SNMFToolStripMenuItem.Enabled = (idir.Length > 0)
-            idir = Directory.GetFiles(ProjectPath, ProjectName + ".Relatedness") : RelatednessToolStripMenuItem.Enabled = (idir.Length > 0)
+            SNMFToolStripMenuItem.Enabled = (Files.Length > 0)
+            Files = Directory.GetFiles(ProjectPath, ProjectName + ".Relatedness") : RelatednessToolStripMenuItem.Enabled = (Files.Length > 0)
         End If
     End Sub
 
@@ -349,8 +349,8 @@ Again:  Reponse = InputBox(Prompt, Title, "1-" + Min(10, NumberIndiv).ToString)
         If FileName.Length < 1 Then : Exit Sub : End If
         Form5.Text = "Pairwise Kinship (File=" + FileName.Substring((FileName.LastIndexOf("\")) + 1) + ")"
         ' True means the chart could not be built, and the form is not shown.
-        Dim ErrStr As Boolean : Form5.createMigrateChart(FileName, NumberIndiv, "kinship", ErrStr)
-        If ErrStr Then : Exit Sub : End If
+        Dim Err As Boolean : Form5.createMigrateChart(FileName, NumberIndiv, "kinship", Err)
+        If Err Then : Exit Sub : End If
         Form5.Show()
         If Form5.WindowState = FormWindowState.Minimized Then : Form5.WindowState = FormWindowState.Normal : End If
         Form5.Activate()
