@@ -18,7 +18,7 @@ Public Class Form6
         LoadButton.Enabled = False
         SaveButton.Enabled = False
 
-        Dim diamsize, spacing, nrows, startitem, enditem, lastitem As Integer
+        Dim diamsize, perrow, nrows, startitem, enditem, lastitem As Integer
 
         ' NumberPops must be set before the form loads. Zero gives empty arrays and no color
         ' buttons.
@@ -26,11 +26,11 @@ Public Class Form6
         ReDim SelectedColor(NumberPops - 1)
 
         diamsize = 40
-        spacing = 20
+        perrow = 20
         ' This is a ceiling division: 45 populations give 45\20=2, plus one for the remainder, so
         ' 3 rows.
-        nrows = NumberPops \ spacing
-        If nrows * spacing < NumberPops Then nrows = nrows + 1
+        nrows = NumberPops \ perrow
+        If nrows * perrow < NumberPops Then nrows = nrows + 1
 
         Dim SpecialLabels(5) As String
 
@@ -43,8 +43,8 @@ Public Class Form6
         For r = 1 To nrows
             Cursor.Current = Cursors.WaitCursor
             DoEvents()
-            startitem = (r - 1) * spacing
-            enditem = Math.Min((r * spacing), NumberPops) - 1
+            startitem = (r - 1) * perrow
+            enditem = Math.Min((r * perrow), NumberPops) - 1
             For i = startitem To enditem
                 lastitem = lastitem + 1
                 ColorBtn(lastitem) = New Button()
@@ -61,7 +61,7 @@ Public Class Form6
 
                     ' Column is i minus the row start. For i=23 in row 2 that is column 3, at
                     ' x=140 and y=80. Row 1 starts at y=40, below the top buttons.
-                    .Location = New Point(20 + (i - ((r - 1) * spacing)) * diamsize, r * diamsize)
+                    .Location = New Point(20 + (i - ((r - 1) * perrow)) * diamsize, r * diamsize)
                     .Size = New Size(diamsize, diamsize)
                     .Visible = True
                 End With
@@ -106,11 +106,11 @@ Public Class Form6
             special_label = If(special_label > -1, special_label, CInt(B.Text) - 1)
 
             ColorBtn(special_label).BackColor = mycolor
-            Dim rbg(2) As Integer
-            rbg(0) = mycolor.R
-            rbg(1) = mycolor.G
-            rbg(2) = mycolor.B
-            ToolTip1.SetToolTip(ColorBtn(special_label), "RGB(" + rbg(0).ToString + "," + rbg(1).ToString + "," + rbg(2).ToString + ")")
+            Dim rgb(2) As Integer
+            rgb(0) = mycolor.R
+            rgb(1) = mycolor.G
+            rgb(2) = mycolor.B
+            ToolTip1.SetToolTip(ColorBtn(special_label), "RGB(" + rgb(0).ToString + "," + rgb(1).ToString + "," + rgb(2).ToString + ")")
         End If
     End Sub
 
@@ -132,48 +132,48 @@ Public Class Form6
         'default colors
         Cursor.Current = Cursors.WaitCursor
         SuspendLayout()
-        Dim N(11, 2) As Byte
-        N(0, 0) = 255 : N(0, 1) = 0 : N(0, 2) = 0
-        N(1, 0) = 0 : N(1, 1) = 255 : N(1, 2) = 0
-        N(2, 0) = 0 : N(2, 1) = 0 : N(2, 2) = 255
-        N(3, 0) = 0 : N(3, 1) = 255 : N(3, 2) = 255
-        N(4, 0) = 255 : N(4, 1) = 0 : N(4, 2) = 255
-        N(5, 0) = 255 : N(5, 1) = 255 : N(5, 2) = 0
-        N(6, 0) = 255 : N(6, 1) = 165 : N(6, 2) = 0
-        N(7, 0) = 128 : N(7, 1) = 0 : N(7, 2) = 255
-        N(8, 0) = 0 : N(8, 1) = 255 : N(8, 2) = 127
-        N(9, 0) = 0 : N(9, 1) = 127 : N(9, 2) = 255
-        N(10, 0) = 176 : N(10, 1) = 157 : N(10, 2) = 185
-        N(11, 0) = 255 : N(11, 1) = 0 : N(11, 2) = 127
+        Dim Palette(11, 2) As Byte
+        Palette(0, 0) = 255 : Palette(0, 1) = 0 : Palette(0, 2) = 0
+        Palette(1, 0) = 0 : Palette(1, 1) = 255 : Palette(1, 2) = 0
+        Palette(2, 0) = 0 : Palette(2, 1) = 0 : Palette(2, 2) = 255
+        Palette(3, 0) = 0 : Palette(3, 1) = 255 : Palette(3, 2) = 255
+        Palette(4, 0) = 255 : Palette(4, 1) = 0 : Palette(4, 2) = 255
+        Palette(5, 0) = 255 : Palette(5, 1) = 255 : Palette(5, 2) = 0
+        Palette(6, 0) = 255 : Palette(6, 1) = 165 : Palette(6, 2) = 0
+        Palette(7, 0) = 128 : Palette(7, 1) = 0 : Palette(7, 2) = 255
+        Palette(8, 0) = 0 : Palette(8, 1) = 255 : Palette(8, 2) = 127
+        Palette(9, 0) = 0 : Palette(9, 1) = 127 : Palette(9, 2) = 255
+        Palette(10, 0) = 176 : Palette(10, 1) = 157 : Palette(10, 2) = 185
+        Palette(11, 0) = 255 : Palette(11, 1) = 0 : Palette(11, 2) = 127
         Dim rgb(2) As Byte
 
 
         Dim rnd As New Random
-        Dim T(11) As Integer
+        Dim Picked(11) As Integer
         ' -1 marks a slot with no palette entry yet. The loop below redraws until it gets an entry
         ' no earlier slot holds.
-        T(0) = -1 : T(1) = -1 : T(2) = -1 : T(3) = -1 : T(4) = -1 : T(5) = -1 : T(6) = -1 : T(7) = -1 : T(8) = -1 : T(9) = -1 : T(10) = -1 : T(11) = -1
+        Picked(0) = -1 : Picked(1) = -1 : Picked(2) = -1 : Picked(3) = -1 : Picked(4) = -1 : Picked(5) = -1 : Picked(6) = -1 : Picked(7) = -1 : Picked(8) = -1 : Picked(9) = -1 : Picked(10) = -1 : Picked(11) = -1
 
         For i = 0 To NumberPops - 1
             If i < 12 Then
-                Do Until T(i) > -1
+                Do Until Picked(i) > -1
                     ' This picks in 0 to min(NumberPops,12)-1. With five populations only palette
                     ' entries 0 to 4 are used, and there are always enough unused picks for the
                     ' loop to end.
                     Dim pick As Integer = rnd.Next(1, Math.Min(NumberPops + 1, 13)) - 1
                     Dim foundmatch = False
                     For k = 0 To i - 1
-                        If pick = T(k) Then
+                        If pick = Picked(k) Then
                             foundmatch = True
                             Exit For
                         End If
 
                     Next k
-                    If Not foundmatch Then T(i) = pick
+                    If Not foundmatch Then Picked(i) = pick
                 Loop
-                rgb(2) = N(T(i), 2)
-                rgb(1) = N(T(i), 1)
-                rgb(0) = N(T(i), 0)
+                rgb(2) = Palette(Picked(i), 2)
+                rgb(1) = Palette(Picked(i), 1)
+                rgb(0) = Palette(Picked(i), 0)
             Else
                 Dim TriesAfterRandom = 0
 
@@ -221,20 +221,20 @@ Public Class Form6
 
     Private Sub SaveButton_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
         Dim result As DialogResult
-        Dim Savingnames As String = ""
+        Dim ColorValues As String = ""
         SaveFileDialog1.Title = "Save the selected colors to a file"
         result = SaveFileDialog1.ShowDialog()
         If result = Windows.Forms.DialogResult.OK Then
             For j = 0 To NumberPops - 1
                 ' Each color is stored as a signed ARGB integer followed by a space. Red is stored
                 ' as -65536.
-                Savingnames = Savingnames & ColorBtn(j).BackColor.ToArgb() & " "
+                ColorValues = ColorValues & ColorBtn(j).BackColor.ToArgb() & " "
             Next
             ' ".color" is added to a chosen name that lacks it, and an existing file is replaced.
             Dim ColorFile As String = SaveFileDialog1.FileName
             If Not ColorFile.EndsWith(".color") Then ColorFile += ".color"
             Try
-                My.Computer.FileSystem.WriteAllText(ColorFile, Savingnames, False)
+                My.Computer.FileSystem.WriteAllText(ColorFile, ColorValues, False)
             Catch ex As Exception
                 MsgBox("Error saving colors to file " + ColorFile + vbCrLf + "The file is in use & cannot be changed.")
 
@@ -267,11 +267,11 @@ Public Class Form6
                         ' A value CInt cannot parse ends this line with a message. Buttons set
                         ' before it keep their new colors.
                         ColorBtn(i).BackColor = Color.FromArgb(CInt(C(i)))
-                        Dim rbg(2) As Integer
-                        rbg(0) = ColorBtn(i).BackColor.R
-                        rbg(1) = ColorBtn(i).BackColor.G
-                        rbg(2) = ColorBtn(i).BackColor.B
-                        ToolTip1.SetToolTip(ColorBtn(i), "RGB(" + rbg(0).ToString + "," + rbg(1).ToString + "," + rbg(2).ToString + ")")
+                        Dim rgb(2) As Integer
+                        rgb(0) = ColorBtn(i).BackColor.R
+                        rgb(1) = ColorBtn(i).BackColor.G
+                        rgb(2) = ColorBtn(i).BackColor.B
+                        ToolTip1.SetToolTip(ColorBtn(i), "RGB(" + rgb(0).ToString + "," + rgb(1).ToString + "," + rgb(2).ToString + ")")
                         DoEvents()
                     Next
 
