@@ -10,7 +10,7 @@ Partial Public Class Form7
         'Check user inputs carefully to insure all inputs are valid
         Dim NPop, NLoci, NAllele, Nrep, Kmax, Kmin, Seed, Scaler As Integer, _
             FSLamda, HSLamda, SelfRate, Null, DropRate, SAdmix, PopFlg As Single, ErrMsg As String = ""
-        Dim NCntPop, NDatSmadm As Integer
+        Dim NCntPop, PopSize As Integer
         Dim MigrationRate As Single
         Dim IndivAndPopFormat As Integer
         Dim ClassFrq(6) As Single
@@ -95,7 +95,7 @@ Partial Public Class Form7
                 ErrMsg = "The path, " & ProjectPath & ", defined in page 1 does not exist!"
             Else
                 Dim ProjectPath1$ = ProjectPath & "\" & ProjectName
-                Dim Alpha$, strData$
+                Dim ParText$, strData$
                 Dim OutPutHandle As StreamWriter
                 'We wriite projects information to a parameter file (.par)
                 If Directory.Exists(ProjectPath1) Then
@@ -243,23 +243,23 @@ Partial Public Class Form7
                     Else
                         For ii As Integer = 0 To NCntPop - 1
                             Dim R = DataGridView3.Rows(ii)
-                            ' NDatSmadm is reused here: first it holds Ne, which must be at least
+                            ' PopSize is reused here: first it holds Ne, which must be at least
                             ' 2, and then the sample size.
-                            Call ValidInteger("effective population size", NDatSmadm, 2, R.Cells(0).Value, ErrMsg, 2)
+                            Call ValidInteger("effective population size", PopSize, 2, R.Cells(0).Value, ErrMsg, 2)
                             If (ErrMsg.Length > 0) Then GoTo LastLine
                             ' The first NPop rows are sampled populations and need a sample size
                             ' of at least 1. The remaining NCntPop - NPop rows must have size 0.
                             ' The row index therefore decides which bound applies.
                             If ii <= NPop - 1 Then
-                                Call ValidInteger("sample size", NDatSmadm, 1, R.Cells(1).Value, ErrMsg, 2)
+                                Call ValidInteger("sample size", PopSize, 1, R.Cells(1).Value, ErrMsg, 2)
                                 ' MinDatSize is only ever raised, so it ends up holding the
                                 ' largest sample size seen. The sibship check further down
                                 ' compares against that value.
-                                If (MinDatSize < NDatSmadm) Then MinDatSize = NDatSmadm
-                                Nind += NDatSmadm
+                                If (MinDatSize < PopSize) Then MinDatSize = PopSize
+                                Nind += PopSize
                             Else
-                                Call ValidInteger("sample size", NDatSmadm, 0, R.Cells(1).Value, ErrMsg, 2)
-                                If (NDatSmadm > 0) Then
+                                Call ValidInteger("sample size", PopSize, 0, R.Cells(1).Value, ErrMsg, 2)
+                                If (PopSize > 0) Then
                                     ' This appends to ErrMsg rather than replacing it.
                                     ' ValidInteger has just cleared ErrMsg, so the text starts
                                     ' with a line break.
@@ -302,18 +302,18 @@ Partial Public Class Form7
                     ErrMsg = "Mean full (or half) sibship size for Poisson distribution is too large!"
                     GoTo LastLine
                 End If
-                Alpha = ""
+                ParText = ""
                 strData = ""
-                Dim TempInt As Integer = ModelListBox.SelectedIndex
+                Dim ModelIndex As Integer = ModelListBox.SelectedIndex
                 ' The spatial model (list index 3) is written as model 1, the same as admixture.
                 ' It is told apart only by the hierarchy field, which holds 0 for it.
-                If (TempInt = 3) Then TempInt = 0
-                strData = TempInt + 1
-                GenNewLine(Alpha, strData, "!Integer, 1/2/3 for Admixture/Hybridization/migration model")
+                If (ModelIndex = 3) Then ModelIndex = 0
+                strData = ModelIndex + 1
+                GenNewLine(ParText, strData, "!Integer, 1/2/3 for Admixture/Hybridization/migration model")
 
                 If (ModelListBox.SelectedIndex <> 2) Then
                     If (ModelListBox.SelectedIndex = 0) Or (ModelListBox.SelectedIndex = 3) Then
-                        GenNewLine(Alpha, SAdmix.ToString, "!Real, Prb of individual admixture")
+                        GenNewLine(ParText, SAdmix.ToString, "!Real, Prb of individual admixture")
                         ' In VB, True converts to -1, so Abs turns a checked box into 1 and an
                         ' unchecked one into 0. The other Abs(...Checked) lines in the file rely
                         ' on the same rule.
@@ -323,26 +323,26 @@ Partial Public Class Form7
                         For ii As Integer = 0 To 6
                             strData += ClassFrq(ii).ToString & " "
                         Next
-                        GenNewLine(Alpha, strData, "!REAL, Paaaa, Paabb, Pabab, Paaab, Paabc, Pabac, Pabcd")
+                        GenNewLine(ParText, strData, "!REAL, Paaaa, Paabb, Pabab, Paaab, Paabc, Pabac, Pabcd")
                         strData = Abs(+HybridPopDataYes.Checked)
                     End If
                     ' The hierarchy field is 2 for two levels, 1 for a single level and 0 for the
                     ' spatial model, as set near the top of this sub.
-                    GenNewLine(Alpha, IndivAndPopFormat.ToString, "!Integer, 1/2=Hierarchy level = 1/2, 0=Spatial model")
-                    GenNewLine(Alpha, NPop.ToString, "!Integer, Number of sampled populations")
-                    GenNewLine(Alpha, strData, "!Boolean, 0/1= PopData available =No/Yes")
-                    GenNewLine(Alpha, PopFlg.ToString, "!REAL, PopFlag=1 probability")
-                    GenNewLine(Alpha, NLoci.ToString, "!Integer, Number of loci")
-                    GenNewLine(Alpha, NAllele.ToString, "!Integer, Number of alleles per locus")
-                    GenNewLine(Alpha, FreqDistListBox.SelectedIndex.ToString, "!Integer, FreDist mode, [0,1,2,3,4]=[Uniform,equal,Triagular,Triagular^2,Triagular^4]")
+                    GenNewLine(ParText, IndivAndPopFormat.ToString, "!Integer, 1/2=Hierarchy level = 1/2, 0=Spatial model")
+                    GenNewLine(ParText, NPop.ToString, "!Integer, Number of sampled populations")
+                    GenNewLine(ParText, strData, "!Boolean, 0/1= PopData available =No/Yes")
+                    GenNewLine(ParText, PopFlg.ToString, "!REAL, PopFlag=1 probability")
+                    GenNewLine(ParText, NLoci.ToString, "!Integer, Number of loci")
+                    GenNewLine(ParText, NAllele.ToString, "!Integer, Number of alleles per locus")
+                    GenNewLine(ParText, FreqDistListBox.SelectedIndex.ToString, "!Integer, FreDist mode, [0,1,2,3,4]=[Uniform,equal,Triagular,Triagular^2,Triagular^4]")
                     If (ModelListBox.SelectedIndex <> 1) Then
-                        Call SmpFstToLine(Alpha, DataGridView1, NPop, IndivAndPopFormat)
+                        Call SmpFstToLine(ParText, DataGridView1, NPop, IndivAndPopFormat)
                     Else
-                        Call SmpFstToLine(Alpha, DataGridView2, NPop, IndivAndPopFormat)
+                        Call SmpFstToLine(ParText, DataGridView2, NPop, IndivAndPopFormat)
                     End If
 
                 Else 'ModelListBox.SelectedIndex=2
-                    GenNewLine(Alpha, NCntPop.ToString, "!Integer, Number of all simulated populations")
+                    GenNewLine(ParText, NCntPop.ToString, "!Integer, Number of all simulated populations")
                     strData = ""
                     With DataGridView3
                         For ii As Integer = 0 To NCntPop - 1
@@ -351,54 +351,54 @@ Partial Public Class Form7
                     End With
                     ' Ne is written for all NCntPop populations. Sample sizes below are written
                     ' only for the first NPop.
-                    GenNewLine(Alpha, strData, "!Ne of each simulated pop")
+                    GenNewLine(ParText, strData, "!Ne of each simulated pop")
                     With DataGridView3
                         For ii As Integer = 0 To NCntPop - 1
                             strData = ""
                             For jj As Integer = 0 To NCntPop - 1
                                 strData = strData & .Rows(ii).Cells(2 + jj).Value.ToString & " "
                             Next
-                            GenNewLine(Alpha, strData, "!REAL, Immigration rate into pop " & ii.ToString)
+                            GenNewLine(ParText, strData, "!REAL, Immigration rate into pop " & ii.ToString)
                         Next
                     End With
-                    GenNewLine(Alpha, Abs(+RadioButton2.Checked).ToString, "!Boolean, 0/1=Sampling before migration = No/Yes")
-                    GenNewLine(Alpha, NPop.ToString, "!Integer, Number of sampled populations")
-                    GenNewLine(Alpha, MigPopFlag.Text, "!REAL, PopFlag=1 probability")
-                    GenNewLine(Alpha, NLoci.ToString, "!Integer, Number of loci")
-                    GenNewLine(Alpha, NAllele.ToString, "!Integer, Number of alleles per locus")
-                    GenNewLine(Alpha, FreqDistListBox.SelectedIndex.ToString, "!Integer, FreDist mode, [0,1,2,3,4]=[Uniform,equal,Triagular,Triagular^2,Triagular^4]")
+                    GenNewLine(ParText, Abs(+RadioButton2.Checked).ToString, "!Boolean, 0/1=Sampling before migration = No/Yes")
+                    GenNewLine(ParText, NPop.ToString, "!Integer, Number of sampled populations")
+                    GenNewLine(ParText, MigPopFlag.Text, "!REAL, PopFlag=1 probability")
+                    GenNewLine(ParText, NLoci.ToString, "!Integer, Number of loci")
+                    GenNewLine(ParText, NAllele.ToString, "!Integer, Number of alleles per locus")
+                    GenNewLine(ParText, FreqDistListBox.SelectedIndex.ToString, "!Integer, FreDist mode, [0,1,2,3,4]=[Uniform,equal,Triagular,Triagular^2,Triagular^4]")
                     strData = ""
                     For ii As Integer = 0 To NPop - 1
                         strData += DataGridView3.Rows(ii).Cells(1).Value.ToString & " "
                     Next
-                    Call GenNewLine(Alpha, strData, "!Integer, sample size for each pop, @ means equal")
+                    Call GenNewLine(ParText, strData, "!Integer, sample size for each pop, @ means equal")
 
                 End If
-                GenNewLine(Alpha, FSLamda.ToString, "!REAL, FSLamda, mean Full sibship size for Poisson distribution")
-                GenNewLine(Alpha, HSLamda.ToString, "!REAL, HSLamda, mean Full sibship size for Poisson distribution")
-                GenNewLine(Alpha, SelfRate.ToString, "!REAL, selfing rate")
-                GenNewLine(Alpha, Abs(+RecessiveYes.Checked).ToString, "!Boolean, 1/0=Recessive marker model = YES/NO")
-                GenNewLine(Alpha, Null.ToString, "!REAL, Null allele frequency")
-                GenNewLine(Alpha, DropRate.ToString, "!REAL, Allelic dropout rate")
-                GenNewLine(Alpha, Seed.ToString, "!INTEGER, Random number seed")
+                GenNewLine(ParText, FSLamda.ToString, "!REAL, FSLamda, mean Full sibship size for Poisson distribution")
+                GenNewLine(ParText, HSLamda.ToString, "!REAL, HSLamda, mean Full sibship size for Poisson distribution")
+                GenNewLine(ParText, SelfRate.ToString, "!REAL, selfing rate")
+                GenNewLine(ParText, Abs(+RecessiveYes.Checked).ToString, "!Boolean, 1/0=Recessive marker model = YES/NO")
+                GenNewLine(ParText, Null.ToString, "!REAL, Null allele frequency")
+                GenNewLine(ParText, DropRate.ToString, "!REAL, Allelic dropout rate")
+                GenNewLine(ParText, Seed.ToString, "!INTEGER, Random number seed")
 
-                GenNewLine(Alpha, """" & ProjectPath & "\" & ProjectName & """", "!String, Output file path & name")
-                GenNewLine(Alpha, Nrep.ToString, "!Integer, number of replicate runs")
-                GenNewLine(Alpha, Kmin.ToString, "!Integer, Minimum K value")
-                GenNewLine(Alpha, Kmax.ToString, "!Integer, Maximum K value")
-                GenNewLine(Alpha, Scaler.ToString, "!Integer, 0/1/2/3 for no/weak/medium/strong scaling")
-                GenNewLine(Alpha$, SearchMethodListBox.SelectedIndex.ToString, "!Integer, clustering search method: assign prob/relatedness")
-                GenNewLine(Alpha, Abs(+ComputeFreqYes.Checked).ToString, "!Boolean, 0/1 output allele frequency estimates = No/Yes")
-                GenNewLine(Alpha, Abs(+LocusFstYes.Checked).ToString, "!Boolean, 0/1 output locus-Fst estimates = No/Yes")
-                GenNewLine(Alpha, Abs(+KMeansYes.Checked).ToString, "!Boolean, 0/1 use K-Means method = No/Yes")
-                GenNewLine(Alpha, Abs(+YesLocusAdmix.Checked).ToString, "!Boolean, 0/1 compute locus admixture = No/Yes")
-                GenNewLine(Alpha, RelatednessListBox.SelectedIndex.ToString, "!Integer, 0/1/2: Compute relatedness = No/Wang/LynchRitland")
-                GenNewLine(Alpha, Abs(+KinshipRadioButtonYes.Checked).ToString, "!Boolean, 0/1 infer kinship = No/Yes")
-                GenNewLine(Alpha, FrePriorListBox.SelectedIndex.ToString, "!Integer, 0/1/2=Undefined/equal/unequal prior allele freq")
+                GenNewLine(ParText, """" & ProjectPath & "\" & ProjectName & """", "!String, Output file path & name")
+                GenNewLine(ParText, Nrep.ToString, "!Integer, number of replicate runs")
+                GenNewLine(ParText, Kmin.ToString, "!Integer, Minimum K value")
+                GenNewLine(ParText, Kmax.ToString, "!Integer, Maximum K value")
+                GenNewLine(ParText, Scaler.ToString, "!Integer, 0/1/2/3 for no/weak/medium/strong scaling")
+                GenNewLine(ParText, SearchMethodListBox.SelectedIndex.ToString, "!Integer, clustering search method: assign prob/relatedness")
+                GenNewLine(ParText, Abs(+ComputeFreqYes.Checked).ToString, "!Boolean, 0/1 output allele frequency estimates = No/Yes")
+                GenNewLine(ParText, Abs(+LocusFstYes.Checked).ToString, "!Boolean, 0/1 output locus-Fst estimates = No/Yes")
+                GenNewLine(ParText, Abs(+KMeansYes.Checked).ToString, "!Boolean, 0/1 use K-Means method = No/Yes")
+                GenNewLine(ParText, Abs(+YesLocusAdmix.Checked).ToString, "!Boolean, 0/1 compute locus admixture = No/Yes")
+                GenNewLine(ParText, RelatednessListBox.SelectedIndex.ToString, "!Integer, 0/1/2: Compute relatedness = No/Wang/LynchRitland")
+                GenNewLine(ParText, Abs(+KinshipRadioButtonYes.Checked).ToString, "!Boolean, 0/1 infer kinship = No/Yes")
+                GenNewLine(ParText, FrePriorListBox.SelectedIndex.ToString, "!Integer, 0/1/2=Undefined/equal/unequal prior allele freq")
                 'The model output data into a file
                 OutPutHandle = New StreamWriter(ProjectParFile)
                 Try
-                    OutPutHandle.WriteLine(Alpha)
+                    OutPutHandle.WriteLine(ParText)
                 Catch ex As Exception
                     ErrMsg = "Error writing inputs to file: " & ProjectParFile & "!"
                 End Try
